@@ -1,0 +1,380 @@
+Partial Public Class Info
+    Inherits System.Windows.Forms.Form
+
+#Region "Functions"
+
+    Public Sub GetOSInfo()
+
+    End Sub
+
+    ''' <summary>
+    ''' Get device statuses
+    ''' </summary>
+    ''' <param name="InitialStatus">Return "Other", "Unknown", "Enabled", "Disabled", "Not Applicable" or "Unknown"</param>
+    ''' <remarks>Return device status, based on custom value</remarks>
+    Public Function GetStatusInfo(ByRef InitialStatus As UInt16) As String
+
+        Dim ReturnValue As String = Nothing
+        Select Case InitialStatus
+
+            ' The string literal is converted to the UInt16 value 1, so the case compares numbers,
+            ' not text.
+            Case CType("1", UInt16)
+                ReturnValue = "Other"
+
+            Case CType("2", UInt16)
+                ReturnValue = "Unknown"
+
+            Case CType("3", UInt16)
+                ReturnValue = "Enabled"
+
+            Case CType("4", UInt16)
+                ReturnValue = "Disabled"
+
+            Case CType("5", UInt16)
+                ReturnValue = "Not Applicable"
+
+            Case Else
+                ReturnValue = "Unknown"
+
+        End Select
+
+        Return ReturnValue
+
+    End Function
+
+#End Region
+
+#Region "Windows Form Events"
+
+
+    Private Sub menu_SearchBing_Click(sender As Object, e As EventArgs) Handles menu_SearchBing.Click
+
+        Dim CurrentLine As String = Tree_SystemInfo.SelectedNode.Text
+
+        ' Only spaces are changed, to "+", so several words become separate query terms. All other
+        ' characters go into the URL as they are. Replace with no match returns the text
+        ' unchanged, so the Contains test only skips the call.
+        If CurrentLine.Contains(" ") Then
+
+            CurrentLine = CurrentLine.Replace(" ", "+")
+
+        End If
+
+        ' Process.Start with a URL opens it in the default browser.
+        Process.Start("http://www.bing.com/search?q=" & CurrentLine)
+
+    End Sub
+
+    Private Sub menu_SearchGoogle_Click(sender As Object, e As EventArgs) Handles menu_SearchGoogle.Click
+
+        Dim CurrentLine As String = Tree_SystemInfo.SelectedNode.Text
+
+        If CurrentLine.Contains(" ") Then
+
+            CurrentLine = CurrentLine.Replace(" ", "+")
+
+        End If
+
+        Process.Start("http://www.google.it/search?source=hp&q=" & CurrentLine)
+
+    End Sub
+
+    Private Sub menu_SearchYahoo_Click(sender As Object, e As EventArgs) Handles menu_SearchYahoo.Click
+
+        Dim CurrentLine As String = Tree_SystemInfo.SelectedNode.Text
+
+        If CurrentLine.Contains(" ") Then
+
+            CurrentLine = CurrentLine.Replace(" ", "+")
+
+        End If
+
+        Process.Start("https://search.yahoo.com/search?p=" & CurrentLine)
+
+    End Sub
+
+    Private Sub menu_SearchDuckDuckGo_Click(sender As Object, e As EventArgs) Handles menu_SearchDuckDuckGo.Click
+
+        Dim CurrentLine As String = Tree_SystemInfo.SelectedNode.Text
+
+        If CurrentLine.Contains(" ") Then
+
+            CurrentLine = CurrentLine.Replace(" ", "+")
+
+        End If
+
+        Process.Start("https://duckduckgo.com/?q=" & CurrentLine)
+
+    End Sub
+
+    Private Sub menu_ExportSelected_Click(sender As Object, e As EventArgs) Handles menu_ExportSelected.Click
+
+        Dim ToFind As String = "--- ZALVARA SYSTEM CLEANER | SYSTEM INFOS ---"
+
+        ' With a child node selected, the whole parent group is exported, the selected node and
+        ' its siblings alike, two levels deep. FileName is not set on this path, so the dialog
+        ' offers whatever name the last export left.
+        If Tree_SystemInfo.SelectedNode.Parent IsNot Nothing Then
+
+            ToFind &= vbNewLine & Tree_SystemInfo.SelectedNode.Parent.Text
+
+            Dim ParentIndex As Integer = Tree_SystemInfo.SelectedNode.Parent.Index
+
+            For i0 As Integer = 0 To Tree_SystemInfo.SelectedNode.Parent.Nodes.Count - 1
+
+                ToFind &= vbNewLine & Tree_SystemInfo.SelectedNode.Parent.Nodes(i0).Text
+
+                If Tree_SystemInfo.SelectedNode.Parent.Nodes(i0).Nodes IsNot Nothing Then
+
+                    For i1 As Integer = 0 To Tree_SystemInfo.SelectedNode.Parent.Nodes(i0).Nodes.Count - 1
+
+                        ToFind &= vbNewLine & "  " & Tree_SystemInfo.SelectedNode.Parent.Nodes(i0).Nodes(i1).Text
+
+                    Next
+
+                End If
+
+            Next
+
+        Else
+
+            ToFind &= vbNewLine & Tree_SystemInfo.SelectedNode.Text
+            SaveInfos.FileName = Tree_SystemInfo.SelectedNode.Text & ".txt"
+
+            Dim ParentIndex As Integer = Tree_SystemInfo.SelectedNode.Index
+
+            For i0 As Integer = 0 To Tree_SystemInfo.SelectedNode.Nodes.Count - 1
+
+                ToFind &= vbNewLine & Tree_SystemInfo.SelectedNode.Nodes(i0).Text
+
+                If Tree_SystemInfo.SelectedNode.Nodes(i0).Nodes IsNot Nothing Then
+
+                    For i1 As Integer = 0 To Tree_SystemInfo.SelectedNode.Nodes(i0).Nodes.Count - 1
+
+                        ToFind &= vbNewLine & "  " & Tree_SystemInfo.SelectedNode.Nodes(i0).Nodes(i1).Text
+
+                    Next
+
+                End If
+
+            Next
+
+        End If
+
+        If SaveInfos.ShowDialog() = Windows.Forms.DialogResult.OK Then
+
+            ' The False argument means an existing file at the chosen path is overwritten, not
+            ' appended to.
+            My.Computer.FileSystem.WriteAllText(SaveInfos.FileName, ToFind, False)
+
+        End If
+
+    End Sub
+
+    Private Sub Tree_SystemInfo_MouseClick(sender As Object, e As MouseEventArgs) Handles Tree_SystemInfo.MouseClick
+
+        If e.Button = MouseButtons.Right Then
+
+            ' TreeView does not select a node on right-click by itself. This makes the context
+            ' menu act on the clicked node. Over empty space GetNodeAt returns Nothing and the
+            ' selection is cleared.
+            Tree_SystemInfo.SelectedNode = Tree_SystemInfo.GetNodeAt(e.X, e.Y)
+
+        End If
+
+    End Sub
+
+    Private Sub menu_ExportAll_Click(sender As Object, e As EventArgs) Handles menu_ExportAll.Click
+
+        Dim ToFind As String
+
+        ' The header ends with a newline and every entry begins with one, so a blank line
+        ' separates the header from the first group.
+        ToFind = "--- ZALVARA SYSTEM CLEANER | SYSTEM INFOS ---" & vbNewLine
+        SaveInfos.FileName = "My System Infos.txt"
+
+        ' Exports three levels. Roots have no indent, children get two spaces and grandchildren
+        ' four. For example, "Processor" > "Name" > "x64" becomes "Processor", "  Name" and "
+        ' x64" on separate lines.
+        For i As Integer = 0 To Tree_SystemInfo.Nodes.Count - 1
+
+            ToFind &= vbNewLine & Tree_SystemInfo.Nodes(i).Text
+
+            If Tree_SystemInfo.Nodes(i).Nodes IsNot Nothing Then
+
+                For i1 As Integer = 0 To Tree_SystemInfo.Nodes(i).Nodes.Count - 1
+
+                    ToFind &= vbNewLine & "  " & Tree_SystemInfo.Nodes(i).Nodes(i1).Text
+
+                    If Tree_SystemInfo.Nodes(i).Nodes(i1).Nodes IsNot Nothing Then
+
+                        For i2 As Integer = 0 To Tree_SystemInfo.Nodes(i).Nodes(i1).Nodes.Count - 1
+
+                            ToFind &= vbNewLine & "    " & Tree_SystemInfo.Nodes(i).Nodes(i1).Nodes(i2).Text
+
+                        Next
+
+                    End If
+
+                Next
+
+            End If
+
+        Next
+
+        If SaveInfos.ShowDialog() = Windows.Forms.DialogResult.OK Then
+
+            My.Computer.FileSystem.WriteAllText(SaveInfos.FileName, ToFind, False)
+
+        End If
+
+    End Sub
+
+    Private Sub menu_exportHTMLSelected_Click(sender As Object, e As EventArgs) Handles menu_exportHTMLSelected.Click
+
+        Dim ToFind As String = "<html>" & vbNewLine & "<head><title>Zalvara System Cleaner | System Info</title> </head>" & vbNewLine & "<body> <h1>ZALVARA SYSTEM CLEANER | SYSTEM INFOS</h1>"
+
+        If Tree_SystemInfo.SelectedNode.Parent IsNot Nothing Then
+
+            ToFind &= vbNewLine & "<p>" & Tree_SystemInfo.SelectedNode.Parent.Text & "</p>"
+
+            Dim ParentIndex As Integer = Tree_SystemInfo.SelectedNode.Parent.Index
+
+            For i0 As Integer = 0 To Tree_SystemInfo.SelectedNode.Parent.Nodes.Count - 1
+
+                ToFind &= vbNewLine & "<p>" & Tree_SystemInfo.SelectedNode.Parent.Nodes(i0).Text & "</p>"
+
+                ' Nodes holds an empty collection even for a leaf, so this test passes and an
+                ' empty <ul></ul> pair is still written for entries without children.
+                If Tree_SystemInfo.SelectedNode.Parent.Nodes(i0).Nodes IsNot Nothing Then
+
+                    ToFind &= vbNewLine & "<ul>"
+
+                    For i1 As Integer = 0 To Tree_SystemInfo.SelectedNode.Parent.Nodes(i0).Nodes.Count - 1
+
+                        ToFind &= vbNewLine & "<li>" & Tree_SystemInfo.SelectedNode.Parent.Nodes(i0).Nodes(i1).Text & "</li>"
+
+                    Next
+
+                    ToFind &= vbNewLine & "</ul>"
+
+                End If
+
+            Next
+
+        Else
+
+            ToFind &= vbNewLine & "<p>" & Tree_SystemInfo.SelectedNode.Text & "</p>"
+            SaveInfos.FileName = Tree_SystemInfo.SelectedNode.Text & ".html"
+
+            Dim ParentIndex As Integer = Tree_SystemInfo.SelectedNode.Index
+
+            For i0 As Integer = 0 To Tree_SystemInfo.SelectedNode.Nodes.Count - 1
+
+                ToFind &= vbNewLine & "<p>" & Tree_SystemInfo.SelectedNode.Nodes(i0).Text & "</p>"
+
+                If Tree_SystemInfo.SelectedNode.Nodes(i0).Nodes IsNot Nothing Then
+
+                    ToFind &= vbNewLine & "<ul>"
+
+                    For i1 As Integer = 0 To Tree_SystemInfo.SelectedNode.Nodes(i0).Nodes.Count - 1
+
+                        ToFind &= vbNewLine & "<li>" & Tree_SystemInfo.SelectedNode.Nodes(i0).Nodes(i1).Text & "</li>"
+
+                    Next
+
+                    ToFind &= vbNewLine & "</ul>"
+
+                End If
+
+            Next
+
+        End If
+
+        ' The closing tags are added without a newline, so they follow the last list line
+        ' directly.
+        ToFind &= "</body></html>"
+
+        If SaveInfos.ShowDialog() = Windows.Forms.DialogResult.OK Then
+
+            My.Computer.FileSystem.WriteAllText(SaveInfos.FileName, ToFind, False)
+
+        End If
+
+    End Sub
+
+    Private Sub menu_exportHTMLAll_Click(sender As Object, e As EventArgs) Handles menu_exportHTMLAll.Click
+
+        Dim ToFind As String = "<html>" & vbNewLine & "<head><title>Zalvara System Cleaner | System Info</title> </head>" & vbNewLine & "<body>" & " <h1>ZALVARA SYSTEM CLEANER | SYSTEM INFOS</h1>" & vbNewLine
+        SaveInfos.FileName = "My System Infos.html"
+
+        For i As Integer = 0 To Tree_SystemInfo.Nodes.Count - 1
+
+            ToFind &= vbNewLine & "<p>" & Tree_SystemInfo.Nodes(i).Text & "</p>"
+
+            If Tree_SystemInfo.Nodes(i).Nodes IsNot Nothing Then
+
+                ToFind &= vbNewLine & "<ul>"
+
+                For i1 As Integer = 0 To Tree_SystemInfo.Nodes(i).Nodes.Count - 1
+
+                    ToFind &= vbNewLine & "<li>" & Tree_SystemInfo.Nodes(i).Nodes(i1).Text & "</li>"
+
+                    If Tree_SystemInfo.Nodes(i).Nodes(i1).Nodes IsNot Nothing Then
+
+                        ToFind &= vbNewLine & "<ul>"
+
+                        For i2 As Integer = 0 To Tree_SystemInfo.Nodes(i).Nodes(i1).Nodes.Count - 1
+
+                            ToFind &= vbNewLine & "<li>" & Tree_SystemInfo.Nodes(i).Nodes(i1).Nodes(i2).Text & "</li>"
+
+                        Next
+
+                        ToFind &= vbNewLine & "</ul>"
+
+                    End If
+
+                Next
+
+                ToFind &= vbNewLine & "</ul>"
+
+            End If
+
+        Next
+
+        ToFind &= "</body></html>"
+
+        If SaveInfos.ShowDialog() = Windows.Forms.DialogResult.OK Then
+
+            My.Computer.FileSystem.WriteAllText(SaveInfos.FileName, ToFind, False)
+
+        End If
+
+    End Sub
+
+#End Region
+
+    ''' <summary>
+    ''' Draws menu item backgrounds: DimGray for the item under the mouse, RGB 70,70,70 for the
+    ''' rest. Each outline starts at x=1 and is 2 pixels narrower and 1 pixel shorter, because
+    ''' DrawRectangle covers width+1 by height+1 pixels. For a 100x22 item it spans x 1..99 and y
+    ''' 0..21, inside the item bounds.
+    ''' </summary>
+    Private Class RendererMenu
+        Inherits ToolStripProfessionalRenderer
+        Protected Overrides Sub OnRenderMenuItemBackground(e As ToolStripItemRenderEventArgs)
+            If e.Item.Selected Then
+                Dim rc = New Rectangle(Point.Empty, e.Item.Size)
+                e.Graphics.FillRectangle(Brushes.DimGray, rc)
+                e.Graphics.DrawRectangle(Pens.DimGray, 1, 0, rc.Width - 2, rc.Height - 1)
+            Else
+                Dim rc = New Rectangle(Point.Empty, e.Item.Size)
+                Dim b = New SolidBrush(Color.FromArgb(70, 70, 70))
+                Dim p = New Pen(b)
+                e.Graphics.FillRectangle(b, rc)
+                e.Graphics.DrawRectangle(p, 1, 0, rc.Width - 2, rc.Height - 1)
+            End If
+        End Sub
+    End Class
+End Class

@@ -1,0 +1,136 @@
+Partial Public Class Info
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' Gets the processor family by code number.
+    ''' </summary>
+    ''' <param name="Valore">The code number.</param>
+    ''' <returns>A value containing the processor family.</returns>
+    Public Function ProcessorFamily(Valore As String) As String
+        ' Seeded with the raw code so the Else branch can append it to the result.
+        Dim ritorno = Valore
+        ' Codes are matched as whole strings, so input such as "011" or " 11" matches no case and
+        ' falls to Else. Unlisted numbers inside the ranges, such as 20 to 23, also fall to Else.
+        Select Case Valore
+            Case "1" : ritorno = "Other"
+            ' Code 2 returns plain "Unknown" with no number attached, which keeps it distinct from
+            ' the "Unknown - <code>" text that Else builds.
+            Case "2" : ritorno = "Unknown"
+            Case "3" : ritorno = "8086"
+            Case "4" : ritorno = "80286"
+            Case "5" : ritorno = "Intel386™ Processor"
+            Case "6" : ritorno = "Intel486™ Processor"
+            Case "7" : ritorno = "8087"
+            Case "8" : ritorno = "80287"
+            Case "9" : ritorno = "80387"
+            Case "10" : ritorno = "80487"
+            Case "11" : ritorno = "Pentium"
+            Case "12" : ritorno = "Pentium Pro"
+            Case "13" : ritorno = "Pentium II"
+            Case "14" : ritorno = "Pentium MMX"
+            Case "15" : ritorno = "Celeron"
+            Case "16" : ritorno = "Pentium II Xeon"
+            Case "17" : ritorno = "Pentium III"
+            Case "18" : ritorno = "M1 Family"
+            Case "19" : ritorno = "M2 Family"
+            Case "24" : ritorno = "AMD Duron"
+            Case "25" : ritorno = "K5"
+            Case "26" : ritorno = "K6"
+            Case "27" : ritorno = "K6-2"
+            Case "28" : ritorno = "K6-3"
+            Case "29" : ritorno = "AMD Athlon"
+            Case "30" : ritorno = "AMD2900"
+            Case "31" : ritorno = "K6-2+"
+            Case "32" : ritorno = "Power PC"
+            Case "33" : ritorno = "Power PC 601"
+            Case "34" : ritorno = "Power PC 603"
+            Case "35" : ritorno = "Power PC 603+"
+            Case "36" : ritorno = "Power PC 604"
+            Case "37" : ritorno = "Power PC 620"
+            Case "38" : ritorno = "Power PC X704"
+            Case "39" : ritorno = "Power PC 750"
+            Case "48" : ritorno = "Alpha"
+            Case "49" : ritorno = "Alpha 21064"
+            Case "50" : ritorno = "Alpha 21066"
+            Case "51" : ritorno = "Alpha 21164"
+            Case "52" : ritorno = "Alpha 21164PC"
+            Case "53" : ritorno = "Alpha 21164a"
+            Case "54" : ritorno = "Alpha 21264"
+            Case "55" : ritorno = "Alpha 21364"
+            Case "64" : ritorno = "MIPS"
+            Case "65" : ritorno = "MIPS R4000"
+            Case "66" : ritorno = "MIPS R4200"
+            Case "67" : ritorno = "MIPS R4400"
+            Case "68" : ritorno = "MIPS R4600"
+            Case "69" : ritorno = "MIPS R10000"
+            Case "80" : ritorno = "SPARC"
+            Case "81" : ritorno = "SuperSPARC"
+            Case "82" : ritorno = "microSPARC II"
+            Case "83" : ritorno = "microSPARC IIep"
+            Case "84" : ritorno = "UltraSPARC"
+            Case "85" : ritorno = "UltraSPARC II"
+            Case "86" : ritorno = "UltraSPARC IIi"
+            Case "87" : ritorno = "UltraSPARC III"
+            Case "88" : ritorno = "UltraSPARC IIIi"
+            Case "96" : ritorno = "68040"
+            Case "97" : ritorno = "68xxx Family"
+            Case "98" : ritorno = "68000"
+            Case "99" : ritorno = "68010"
+            Case "100" : ritorno = "68020"
+            Case "101" : ritorno = "68030"
+            Case "112" : ritorno = "Hobbit"
+            Case "120" : ritorno = "Crusoe TM5000"
+            Case "121" : ritorno = "Crusoe™ TM3000"
+            Case "122" : ritorno = "Efficeon TM8000"
+            Case "128" : ritorno = "Weitek"
+            Case "130" : ritorno = "Itanium"
+            Case "131" : ritorno = "AMD Athlon 64"
+            Case "132" : ritorno = "AMD Opteron"
+            Case "141" : ritorno = "AMD Phenom"
+            Case "144" : ritorno = "PA-RISC"
+            Case "145" : ritorno = "PA-RISC 8500"
+            Case "146" : ritorno = "PA-RISC 8000"
+            Case "147" : ritorno = "PA-RISC 7300LC"
+            Case "148" : ritorno = "PA-RISC 7200"
+            Case "149" : ritorno = "PA-RISC 7100LC"
+            Case "150" : ritorno = "PA-RISC 7100"
+            Case "160" : ritorno = "V30"
+            Case "176" : ritorno = "Pentium III Xeon"
+            Case "177" : ritorno = "Pentium III Intel SpeedStep"
+            Case "178" : ritorno = "Pentium 4"
+            Case "179" : ritorno = "Intel Xeon"
+            Case "180" : ritorno = "AS400"
+            Case "181" : ritorno = "Intel Xeon MP"
+            Case "182" : ritorno = "AMD Athlon XP"
+            Case "183" : ritorno = "AMD Athlon™ MP"
+            Case "184" : ritorno = "Intel Itanium 2"
+            Case "185" : ritorno = "Intel Pentium M"
+            Case "190" : ritorno = "K7"
+            Case "200" : ritorno = "IBM390"
+            Case "201" : ritorno = "G4"
+            Case "202" : ritorno = "G6"
+            Case "203" : ritorno = "G6"
+            Case "204" : ritorno = "z/Architecture"
+            Case "250" : ritorno = "i860"
+            Case "251" : ritorno = "i960"
+            Case "260" : ritorno = "SH-3"
+            Case "261" : ritorno = "SH-4"
+            Case "280" : ritorno = "ARM"
+            Case "281" : ritorno = "StrongARM"
+            Case "300" : ritorno = "6x86"
+            Case "301" : ritorno = "MediaGX"
+            Case "302" : ritorno = "MII"
+            Case "320" : ritorno = "WinChip"
+            Case "350" : ritorno = "DSP"
+            Case "500" : ritorno = "Video Processor"
+            ' Example: "7000" becomes "Unknown - 7000". An empty or Nothing code also lands here
+            ' and leaves nothing after the dash.
+            Case Else : ritorno = $"Unknown - {ritorno}"
+
+        End Select
+        ' Every branch reassigns the result, so the caller never gets the bare input back. It gets
+        ' either a family name or the marked unknown text.
+        Return ritorno
+    End Function
+
+End Class

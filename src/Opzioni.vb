@@ -1,0 +1,10 @@
+Public Class Opzioni
+    
+
+    Private Sub Opzioni_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' English is the only item the designer adds, so index 0 exists.
+        cmb_Language.SelectedIndex = 0
+    End Sub
+
+
+End Class
