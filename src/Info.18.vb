@@ -3,6 +3,15 @@ Partial Public Class Info
 
 #Region "Functions"
 
+    ''' <summary>
+    ''' The form's default instance, which the Get*Info methods write to as "Info".
+    ''' </summary>
+    Private Shared ReadOnly Property Info As Info
+        Get
+            Return My.Forms.Info
+        End Get
+    End Property
+
     Public Sub GetOSInfo()
 
     End Sub
