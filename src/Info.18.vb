@@ -12,8 +12,27 @@ Partial Public Class Info
         End Get
     End Property
 
+    ''' <summary>
+    ''' Adds a root node keyed "Node_OS" at the top of the tree, with the operating system's lines.
+    ''' </summary>
     Public Sub GetOSInfo()
+        Dim computer As String = "."
+        Dim systems As Object = GetObject("winmgmts:" & _
+                        "{impersonationLevel=impersonate}!\\" & computer & "\root\cimv2").ExecQuery("Select * from Win32_OperatingSystem")
 
+        Me.Tree_SystemInfo.Nodes.Insert(0, "Node_OS", "Operating System", 0, 0)
+        For Each os As Object In systems
+            Try
+                Me.Tree_SystemInfo.Nodes("Node_OS").Nodes.Add("Caption: " & os.Caption)
+                Me.Tree_SystemInfo.Nodes("Node_OS").Nodes.Add("Version: " & os.Version)
+                Me.Tree_SystemInfo.Nodes("Node_OS").Nodes.Add("Build Number: " & os.BuildNumber)
+                Me.Tree_SystemInfo.Nodes("Node_OS").Nodes.Add("Architecture: " & os.OSArchitecture)
+                Me.Tree_SystemInfo.Nodes("Node_OS").Nodes.Add("Computer Name: " & os.CSName)
+                Me.Tree_SystemInfo.Nodes("Node_OS").Nodes.Add("Install Date: " & os.InstallDate)
+                Me.Tree_SystemInfo.Nodes("Node_OS").Nodes.Add("Last Boot Up Time: " & os.LastBootUpTime)
+            Catch ex As Exception
+            End Try
+        Next
     End Sub
 
     ''' <summary>
