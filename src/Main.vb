@@ -22,6 +22,7 @@ Public Class Main
     End Sub
 
     Private Sub Main_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        load_language()
 
         ' Every root node of the software tree starts checked. An empty tree leaves nothing
         ' checked.

@@ -6,5 +6,9 @@ Public Class Opzioni
         cmb_Language.SelectedIndex = 0
     End Sub
 
+    Private Sub cmb_Language_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cmb_Language.SelectedIndexChanged
+        set_language(cmb_Language.Text)
+    End Sub
+
 
 End Class

@@ -20,7 +20,7 @@ Module languages
 
         If dir.Count > 0 Then
             Try
-                For a As Integer = 0 To dir.Count
+                For a As Integer = 0 To dir.Count - 1
                     doc.Load(dir(a))
                     Dim filename As String = My.Computer.FileSystem.GetFileInfo(dir(a).ToString).Name.Replace(".xml", "")
                     ' The saved setting holds a file name such as "eng" for eng.xml, not the
