@@ -130,29 +130,31 @@ Partial Public Class Cleaning
     ''' <summary>
     ''' Adds a row for each file below Folder, or for each file matching Pattern directly in it,
     ''' with the category Tag and the program's Icon, and counts it in the totals. Returns the bytes
-    ''' listed; a missing folder gives 0 and a file that can't be read is skipped.
+    ''' listed; a missing folder gives 0, and a file or folder that can't be read is skipped.
     ''' </summary>
     Private Function ListFiles(Folder As String, Tag As String, Icon As Integer, Optional Pattern As String = Nothing) As Long
         Dim Found As Long = 0
         If Not Directory.Exists(Folder) Then Return 0
-        Dim Files() As String
-        If Pattern Is Nothing Then
-            Files = Directory.GetFiles(Folder, "*", SearchOption.AllDirectories)
-        Else
-            Files = Directory.GetFiles(Folder, Pattern)
-        End If
-        For Each FilePath In Files
-            Try
-                Dim Length As Long = New FileInfo(FilePath).Length
-                Dim Row As ListViewItem = Tree_Detailed.Items.Add(FilePath, Icon)
-                Row.SubItems.Add(ConvertiFileSize.roundObjectSize(Length))
-                Row.Tag = Tag
-                Found += Length
-                TotalCleanFiles += 1
-            Catch ex As IOException
-            End Try
-        Next
-        TotalCleanSize += Found
+        Try
+            For Each FilePath In Directory.GetFiles(Folder, If(Pattern, "*"))
+                Try
+                    Dim Length As Long = New FileInfo(FilePath).Length
+                    Dim Row As ListViewItem = Tree_Detailed.Items.Add(FilePath, Icon)
+                    Row.SubItems.Add(ConvertiFileSize.roundObjectSize(Length))
+                    Row.Tag = Tag
+                    Found += Length
+                    TotalCleanSize += Length
+                    TotalCleanFiles += 1
+                Catch ex As IOException
+                End Try
+            Next
+            If Pattern Is Nothing Then
+                For Each SubFolder In Directory.GetDirectories(Folder)
+                    Found += ListFiles(SubFolder, Tag, Icon)
+                Next
+            End If
+        Catch ex As UnauthorizedAccessException
+        End Try
         Return Found
     End Function
 
