@@ -122,7 +122,7 @@ Public Class Cleaning
         ScanForChecked()
 
         'Make sure the cleaning progress is viewed at the same time as the clean button is being pressed.
-        CleaningProgress.DeleteProgress.Maximum = Tree_Detailed.Items.Count - 1
+        CleaningProgress.DeleteProgress.Maximum = Tree_Detailed.Items.Count
         ' Set before Show so the progress window stays above this form while the worker runs.
         CleaningProgress.TopMost = True
         CleaningProgress.Show()
@@ -1109,8 +1109,7 @@ Public Class Cleaning
         ' ProgressPercentage holds the list index sent by DoWork, so it must stay within the
         ' list's bounds.
         CleaningProgress.lbl_CurrentRemovedFile.Text = Tree_Detailed.Items(e.ProgressPercentage).Text
-        ' Advances the bar once per list entry. Its Maximum was set to Count - 1 when the clean
-        ' started.
+        ' Advances the bar once per list entry. Its Maximum was set to Count when the clean started.
         CleaningProgress.DeleteProgress.PerformStep()
     End Sub
 End Class
