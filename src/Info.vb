@@ -249,7 +249,7 @@ Partial Public Class Info
         'SaveInfos
         '
         Me.SaveInfos.DefaultExt = "txt"
-        Me.SaveInfos.Filter = """TXT Files|*.txt"""
+        Me.SaveInfos.Filter = "TXT Files|*.txt"
         '
         'Info
         '
