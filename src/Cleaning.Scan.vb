@@ -136,18 +136,19 @@ Partial Public Class Cleaning
         Dim Found As Long = 0
         If Not Directory.Exists(Folder) Then Return 0
         Try
+            ' Rows are added to the list together: one by one, each redraws the list.
+            Dim Rows As New List(Of ListViewItem)
             For Each FilePath In Directory.GetFiles(Folder, If(Pattern, "*"))
                 Try
                     Dim Length As Long = New FileInfo(FilePath).Length
-                    Dim Row As ListViewItem = Tree_Detailed.Items.Add(FilePath, Icon)
-                    Row.SubItems.Add(ConvertiFileSize.roundObjectSize(Length))
-                    Row.Tag = Tag
+                    Rows.Add(New ListViewItem({FilePath, ConvertiFileSize.roundObjectSize(Length)}, Icon) With {.Tag = Tag})
                     Found += Length
-                    TotalCleanSize += Length
-                    TotalCleanFiles += 1
                 Catch ex As IOException
                 End Try
             Next
+            Tree_Detailed.Items.AddRange(Rows.ToArray())
+            TotalCleanSize += Found
+            TotalCleanFiles += Rows.Count
             If Pattern Is Nothing Then
                 For Each SubFolder In Directory.GetDirectories(Folder)
                     Found += ListFiles(SubFolder, Tag, Icon)
