@@ -47,19 +47,18 @@ Namespace My
         Private Function TrashPath(Entry As String) As String
             Dim DataHome As String = Environment.GetEnvironmentVariable("XDG_DATA_HOME")
             If String.IsNullOrEmpty(DataHome) Then DataHome = Path.Combine(Environment.GetEnvironmentVariable("HOME"), ".local", "share")
-            Dim Trash As String = Path.Combine(DataHome, "Trash")
-            IO.Directory.CreateDirectory(Path.Combine(Trash, "files"))
-            IO.Directory.CreateDirectory(Path.Combine(Trash, "info"))
+            Dim Files As String = IO.Directory.CreateDirectory(Path.Combine(DataHome, "Trash", "files")).FullName
+            Dim Info As String = IO.Directory.CreateDirectory(Path.Combine(DataHome, "Trash", "info")).FullName
             Dim Name As String = Path.GetFileName(Entry)
             Dim Count As Integer = 1
-            While IO.File.Exists(Path.Combine(Trash, "files", Name)) OrElse IO.Directory.Exists(Path.Combine(Trash, "files", Name))
+            While IO.File.Exists(Path.Combine(Files, Name)) OrElse IO.Directory.Exists(Path.Combine(Files, Name))
                 Count += 1
                 Name = Path.GetFileNameWithoutExtension(Entry) & "." & Count & Path.GetExtension(Entry)
             End While
-            IO.File.WriteAllText(Path.Combine(Trash, "info", Name & ".trashinfo"),
+            IO.File.WriteAllText(Path.Combine(Info, Name & ".trashinfo"),
                                  "[Trash Info]" & vbLf & "Path=" & Uri.EscapeUriString(Path.GetFullPath(Entry)) & vbLf &
                                  "DeletionDate=" & Date.Now.ToString("yyyy-MM-ddTHH:mm:ss") & vbLf)
-            Return Path.Combine(Trash, "files", Name)
+            Return Path.Combine(Files, Name)
         End Function
 
         Public Function FileExists(file As String) As Boolean
