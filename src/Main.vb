@@ -4,8 +4,8 @@ Public Class Main
     Private Sub btn_SystemInfo_Click(sender As Object, e As EventArgs) Handles btn_SystemInfo.Click
         Info.TopLevel = False
         Try
-            MainPanel.Controls.Remove(Cleaning)
-            MainPanel.Controls.Remove(Opzioni)
+            Cleaning.Hide()
+            Opzioni.Hide()
 
         Catch ex As Exception
 
@@ -44,7 +44,7 @@ Public Class Main
     End Sub
 
     ''' <summary>
-    ''' All three pages are resized, even those not shown, so whichever page is added next already
+    ''' All three pages are resized, even those not shown, so whichever page is shown next already
     ''' fills MainPanel.
     ''' </summary>
     Private Sub Main_Resize(sender As Object, e As EventArgs) Handles MyBase.Resize
@@ -63,8 +63,8 @@ Public Class Main
 
         Cleaning.TopLevel = False
         Try
-            MainPanel.Controls.Remove(Info)
-            MainPanel.Controls.Remove(Opzioni)
+            Info.Hide()
+            Opzioni.Hide()
         Catch ex As Exception
 
         End Try
@@ -93,8 +93,8 @@ Public Class Main
     Private Sub btn_OptionsTitle_Click(sender As Object, e As EventArgs) Handles btn_OptionsTitle.Click
         Opzioni.TopLevel = False
         Try
-            MainPanel.Controls.Remove(Info)
-            MainPanel.Controls.Remove(Cleaning)
+            Info.Hide()
+            Cleaning.Hide()
         Catch ex As Exception
 
         End Try

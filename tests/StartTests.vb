@@ -5,6 +5,11 @@ Public Class StartTests
     <Fact>
     Public Sub MainOpensOnTheCleaningPageAndItsButtonsSwapAndResizeThePages()
         Ui.Run(Sub()
+                   Environment.SetEnvironmentVariable("DRAVIRIX_WMI", Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "wmi-test.txt"))
+                   MyProject.Forms.Main = Nothing
+                   MyProject.Forms.Cleaning = Nothing
+                   MyProject.Forms.Info = Nothing
+                   MyProject.Forms.Opzioni = Nothing
                    Dim Main As DraviRix.Main = MyProject.Forms.Main
                    Main.Show()
                    Application.DoEvents()
@@ -12,12 +17,23 @@ Public Class StartTests
                    Assert.Equal({CType(MyProject.Forms.Cleaning, Control)}, Main.MainPanel.Controls.Cast(Of Control)())
                    Assert.All(MyProject.Forms.Cleaning.Tree_SoftwareList.Nodes.Cast(Of TreeNode)(), Sub(Root) Assert.True(Root.Checked))
 
-                   Main.btn_SystemInfo.PerformClick()
-                   Assert.Equal({CType(MyProject.Forms.Info, Control)}, Main.MainPanel.Controls.Cast(Of Control)())
-                   Main.btn_OptionsTitle.PerformClick()
-                   Assert.Equal({CType(MyProject.Forms.Opzioni, Control)}, Main.MainPanel.Controls.Cast(Of Control)())
-                   Main.btn_SystemCleaner.PerformClick()
-                   Assert.Equal({CType(MyProject.Forms.Cleaning, Control)}, Main.MainPanel.Controls.Cast(Of Control)())
+                   Dim Lines As New List(Of Integer)
+                   For Each Visit In {Main.btn_SystemInfo, Main.btn_SystemCleaner, Main.btn_SystemInfo, Main.btn_OptionsTitle, Main.btn_SystemCleaner}
+                       Visit.PerformClick()
+                       Dim Page As Form = If(Visit Is Main.btn_SystemInfo, MyProject.Forms.Info, If(Visit Is Main.btn_OptionsTitle, CType(MyProject.Forms.Opzioni, Form), MyProject.Forms.Cleaning))
+                       Assert.Equal({CType(Page, Control)}, Main.MainPanel.Controls.Cast(Of Control)().Where(Function(Shown) Shown.Visible))
+                       If Visit Is Main.btn_SystemInfo Then
+                           Dim Tree As TreeView = MyProject.Forms.Info.Tree_SystemInfo
+                           Assert.Single(Tree.Nodes.Cast(Of TreeNode)(), Function(Root) Root.Text = "Operating System")
+                           Lines.Add(Tree.GetNodeCount(True))
+                       End If
+                   Next
+                   Assert.Equal(Lines(0), Lines(1))
+
+                   Dim Cleaning As DraviRix.Cleaning = MyProject.Forms.Cleaning
+                   Cleaning.Tree_SoftwareList.Nodes("Node_Windows").Checked = False
+                   Ui.Click(Cleaning.btn_ScanNow)
+                   Ui.WaitFor(Function() Cleaning.lblTotalSpace.Text <> "0 Mb")
 
                    Main.Size = New Drawing.Size(Main.Width + 120, Main.Height + 60)
                    Application.DoEvents()

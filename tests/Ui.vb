@@ -61,6 +61,15 @@ Friend Module Ui
     End Sub
 
     ''' <summary>
+    ''' Clicks the middle of Target with the X server's mouse (through xdotool), so that the click
+    ''' goes to whichever window is on top there, as a user's click does.
+    ''' </summary>
+    Public Sub Click(Target As Control)
+        Dim Middle As Drawing.Point = Target.PointToScreen(New Drawing.Point(Target.Width \ 2, Target.Height \ 2))
+        Diagnostics.Process.Start("xdotool", String.Format("mousemove {0} {1} click 1", Middle.X, Middle.Y)).WaitForExit()
+    End Sub
+
+    ''' <summary>
     ''' Once the next modal window titled Title opens, hands it to Answer; disposing the returned
     ''' timer stops the watch.
     ''' </summary>
