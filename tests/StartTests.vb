@@ -17,11 +17,12 @@ Public Class StartTests
                    Assert.Equal({CType(MyProject.Forms.Cleaning, Control)}, Main.MainPanel.Controls.Cast(Of Control)())
                    Assert.All(MyProject.Forms.Cleaning.Tree_SoftwareList.Nodes.Cast(Of TreeNode)(), Sub(Root) Assert.True(Root.Checked))
 
+                   Dim Pages As New Dictionary(Of Button, Control) From {
+                       {Main.btn_SystemCleaner, MyProject.Forms.Cleaning}, {Main.btn_SystemInfo, MyProject.Forms.Info}, {Main.btn_OptionsTitle, MyProject.Forms.Opzioni}}
                    Dim Lines As New List(Of Integer)
                    For Each Visit In {Main.btn_SystemInfo, Main.btn_SystemCleaner, Main.btn_SystemInfo, Main.btn_OptionsTitle, Main.btn_SystemCleaner}
                        Visit.PerformClick()
-                       Dim Page As Form = If(Visit Is Main.btn_SystemInfo, MyProject.Forms.Info, If(Visit Is Main.btn_OptionsTitle, CType(MyProject.Forms.Opzioni, Form), MyProject.Forms.Cleaning))
-                       Assert.Equal({CType(Page, Control)}, Main.MainPanel.Controls.Cast(Of Control)().Where(Function(Shown) Shown.Visible))
+                       Assert.Equal({Pages(Visit)}, Main.MainPanel.Controls.Cast(Of Control)().Where(Function(Shown) Shown.Visible))
                        If Visit Is Main.btn_SystemInfo Then
                            Dim Tree As TreeView = MyProject.Forms.Info.Tree_SystemInfo
                            Assert.Single(Tree.Nodes.Cast(Of TreeNode)(), Function(Root) Root.Text = "Operating System")
