@@ -50,6 +50,9 @@ Public Class Cleaning
     ''' list later in ScanForChecked.
     ''' </summary>
     Private Sub btn_ScanNow_Click(sender As Object, e As EventArgs) Handles btn_ScanNow.Click
+        ' A clean still running reads the list, so a scan then would empty and refill it under the
+        ' worker; the click does nothing until the clean is done.
+        If AsyncCleaner.IsBusy = True Then Exit Sub
         'Does the proces
         TotalCleanSize = 0
         TotalCleanFiles = 0

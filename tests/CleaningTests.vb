@@ -108,6 +108,23 @@ Public Class CleaningTests
     End Sub
 
     <Fact>
+    Public Sub ScanNowDuringACleanLeavesTheListToTheClean()
+        Ui.Run(Sub()
+                   Dim Cached As String() = Enumerable.Range(1, 300).Select(Function(i) Ui.WriteFile(Path.Combine(Path.GetDirectoryName(ChromeData), "f_" & i), 10)).ToArray()
+                   Dim Cleaning As DraviRix.Cleaning = Scanned()
+                   Cleaning.btn_CleanNow.PerformClick()
+                   Dim Progress As DraviRix.CleaningProgress = MyProject.Forms.CleaningProgress
+                   Ui.WaitFor(Function() Progress.DeleteProgress.Value > 100)
+                   Using Watch As IDisposable = Ui.WhenModalOpens("Error", Sub(Box) Box.Close())
+                       Cleaning.btn_ScanNow.PerformClick()
+                       Ui.WaitFor(Function() Not Progress.Visible)
+                   End Using
+                   Assert.Empty(Cached.Where(Function(Entry) File.Exists(Entry)))
+                   Assert.False(File.Exists(ChromeData))
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub CleanNowAfterAScanThatFoundNothingFinishesWithTheTotalsReset()
         Ui.Run(Sub()
                    Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", Ui.NewFolder())
