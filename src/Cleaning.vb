@@ -1097,10 +1097,13 @@ Public Class Cleaning
     ''' </summary>
     Private Sub AsyncCleaner_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles AsyncCleaner.RunWorkerCompleted
         'Cleansing is done
-        ClearAfterClean()
+        ' A clean that stopped on an error keeps its list, and the error is shown once the
+        ' progress window is gone.
+        If e.Error Is Nothing Then ClearAfterClean()
         ' Hides rather than closes the window, so the same progress window can be shown again for
         ' the next clean.
         CleaningProgress.Hide()
+        If e.Error IsNot Nothing Then MessageBox.Show(e.Error.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
     End Sub
 
 
