@@ -78,6 +78,9 @@ Partial Public Class Info
 
     Private Sub menu_SearchBing_Click(sender As Object, e As EventArgs) Handles menu_SearchBing.Click
 
+        ' After a right-click on empty space nothing is selected, and the menu has no line to act on.
+        If Tree_SystemInfo.SelectedNode Is Nothing Then Exit Sub
+
         Dim CurrentLine As String = Tree_SystemInfo.SelectedNode.Text
 
         ' Only spaces are changed, to "+", so several words become separate query terms. All other
@@ -96,6 +99,8 @@ Partial Public Class Info
 
     Private Sub menu_SearchGoogle_Click(sender As Object, e As EventArgs) Handles menu_SearchGoogle.Click
 
+        If Tree_SystemInfo.SelectedNode Is Nothing Then Exit Sub
+
         Dim CurrentLine As String = Tree_SystemInfo.SelectedNode.Text
 
         If CurrentLine.Contains(" ") Then
@@ -109,6 +114,8 @@ Partial Public Class Info
     End Sub
 
     Private Sub menu_SearchYahoo_Click(sender As Object, e As EventArgs) Handles menu_SearchYahoo.Click
+
+        If Tree_SystemInfo.SelectedNode Is Nothing Then Exit Sub
 
         Dim CurrentLine As String = Tree_SystemInfo.SelectedNode.Text
 
@@ -124,6 +131,8 @@ Partial Public Class Info
 
     Private Sub menu_SearchDuckDuckGo_Click(sender As Object, e As EventArgs) Handles menu_SearchDuckDuckGo.Click
 
+        If Tree_SystemInfo.SelectedNode Is Nothing Then Exit Sub
+
         Dim CurrentLine As String = Tree_SystemInfo.SelectedNode.Text
 
         If CurrentLine.Contains(" ") Then
@@ -137,6 +146,8 @@ Partial Public Class Info
     End Sub
 
     Private Sub menu_ExportSelected_Click(sender As Object, e As EventArgs) Handles menu_ExportSelected.Click
+
+        If Tree_SystemInfo.SelectedNode Is Nothing Then Exit Sub
 
         Dim ToFind As String = "--- ZALVARA SYSTEM CLEANER | SYSTEM INFOS ---"
 
@@ -260,6 +271,8 @@ Partial Public Class Info
     End Sub
 
     Private Sub menu_exportHTMLSelected_Click(sender As Object, e As EventArgs) Handles menu_exportHTMLSelected.Click
+
+        If Tree_SystemInfo.SelectedNode Is Nothing Then Exit Sub
 
         Dim ToFind As String = "<html>" & vbNewLine & "<head><title>Zalvara System Cleaner | System Info</title> </head>" & vbNewLine & "<body> <h1>ZALVARA SYSTEM CLEANER | SYSTEM INFOS</h1>"
 

@@ -68,6 +68,19 @@ Public Class InfoTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub SearchAndExportSelectedDoNothingAfterARightClickOnEmptySpace()
+        Ui.Run(Sub()
+                   Dim Info As DraviRix.Info = Loaded()
+                   Dim Tree As TreeView = Info.Tree_SystemInfo
+                   Ui.Raise(Tree, "OnMouseClick", New MouseEventArgs(MouseButtons.Right, 1, 5, Tree.Height - 5, 0))
+                   Assert.Null(Tree.SelectedNode)
+                   For Each Item In {Info.menu_SearchBing, Info.menu_SearchDuckDuckGo, Info.menu_SearchGoogle, Info.menu_SearchYahoo, Info.menu_ExportSelected, Info.menu_exportHTMLSelected}
+                       Item.PerformClick()
+                   Next
+               End Sub)
+    End Sub
+
     ''' <summary>
     ''' Clicks an export with Node selected, saves as FileName in a new folder and gives the lines
     ''' written; the dialog adds .txt to a name without an extension.
