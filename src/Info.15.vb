@@ -16,8 +16,9 @@ Partial Public Class Info
             ' still gets its other rows.
             On Error Resume Next
             ' Caption is both key and text, and every later row finds the device node by it. Item
-            ' returns the first node with a key, so devices sharing a caption put their rows under
-            ' the first one.
+            ' returns the first node with a key, so an earlier device with the same caption gives
+            ' its key up first.
+            If Info.Tree_SystemInfo.Nodes("Node_Other").Nodes.ContainsKey(objItem.Caption) Then Info.Tree_SystemInfo.Nodes("Node_Other").Nodes.Item(objItem.Caption).Name = ""
             Info.Tree_SystemInfo.Nodes("Node_Other").Nodes.Add(objItem.Caption, objItem.Caption)
             Info.Tree_SystemInfo.Nodes("Node_Other").Nodes.Item(objItem.Caption).Nodes.Add("Availability: " & objItem.Availability)
             Info.Tree_SystemInfo.Nodes("Node_Other").Nodes.Item(objItem.Caption).Nodes.Add("Config Manager Error Code: " & objItem.ConfigManagerErrorCode)

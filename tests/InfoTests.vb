@@ -29,6 +29,7 @@ Public Class InfoTests
                    Assert.Equal({"Manufacturer: Board Maker", "Product: B1", "Serial Number: S1", "Version: V1"}, Lines(Tree.Nodes("Node_Motherboard")))
                    Assert.Equal({"Manufacturer: Chip Maker", "Current Clock Speed: 3600 MHz", "Architecture: x64", "Family: AMD Athlon 64"}, Lines(Tree.Nodes("Node_CPU")))
                    Assert.Equal({"BANK 0", "BANK 1"}, Lines(Tree.Nodes("Node_Ram")))
+                   Assert.Equal({"Name: Mouse A", "Name: Mouse B"}, Tree.Nodes("Node_Other").Nodes.Cast(Of TreeNode)().Select(Function(Mouse) Lines(Mouse).Single(Function(Line) Line.StartsWith("Name: "))))
                End Sub)
     End Sub
 
