@@ -33,8 +33,9 @@ Partial Public Class Info
             ' one node and the loop goes on to the next property and the next battery.
             On Error Resume Next
             ' The battery node uses Caption as both key and text, and every later line finds it
-            ' again by that key. If two batteries share a Caption, Nodes.Item returns the first
-            ' match, so both sets of values end up under the first node.
+            ' again by that key. Nodes.Item returns the first match, so an earlier battery with the
+            ' same Caption gives its key up first.
+            If Info.Tree_SystemInfo.Nodes("Node_Battery").Nodes.ContainsKey(obj.Caption) Then Info.Tree_SystemInfo.Nodes("Node_Battery").Nodes.Item(obj.Caption).Name = ""
             Info.Tree_SystemInfo.Nodes("Node_Battery").Nodes.Add(obj.Caption, obj.Caption, 15, 15)
             ' Image index 15 is used for both the normal and the selected image on every node.
             Info.Tree_SystemInfo.Nodes("Node_Battery").Nodes.Item(obj.Caption).Nodes.Add("Availability: " & obj.Availability, "Availability: " & obj.Availability, 15, 15)

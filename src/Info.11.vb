@@ -18,9 +18,9 @@ Partial Public Class Info
             ' rest of a probe's entries, and errors are never reported.
             On Error Resume Next
             ' The Caption is both the key and the text of the probe's node, and every line below
-            ' finds that node again by this key. If two probes share a Caption, the key lookup
-            ' returns the first matching node, so the second probe's properties are added under
-            ' the first probe's node.
+            ' finds that node again by this key. The key lookup returns the first matching node,
+            ' so an earlier probe with the same Caption gives its key up first.
+            If Info.Tree_SystemInfo.Nodes("Node_Voltage").Nodes.ContainsKey(objItem.Caption) Then Info.Tree_SystemInfo.Nodes("Node_Voltage").Nodes(objItem.Caption).Name = ""
             Info.Tree_SystemInfo.Nodes("Node_Voltage").Nodes.Add(objItem.Caption, objItem.Caption, 15, 15)
             ' Each property line builds its own lookup path from the root instead of holding a
             ' node reference. If the Node_Voltage root or the probe node is absent, each line

@@ -29,8 +29,10 @@ Partial Public Class Info
             ' leaves out only that line's node and raises nothing to the caller.
             On Error Resume Next
             ' The battery's Caption is both the key and the text of its node. Every following line
-            ' finds that node again with Nodes.Item(Caption), so this Add must come first. Both
-            ' image indexes are 15 so the icon stays the same when the node is selected.
+            ' finds that node again with Nodes.Item(Caption), so this Add must come first, and an
+            ' earlier battery with the same Caption gives its key up before it. Both image indexes
+            ' are 15 so the icon stays the same when the node is selected.
+            If Info.Tree_SystemInfo.Nodes("Node_PortableBattery").Nodes.ContainsKey(objItem.Caption) Then Info.Tree_SystemInfo.Nodes("Node_PortableBattery").Nodes.Item(objItem.Caption).Name = ""
             Info.Tree_SystemInfo.Nodes("Node_PortableBattery").Nodes.Add(objItem.Caption, objItem.Caption, 15, 15)
             ' Each property node uses the same "Name: value" string as its key and its text.
             Info.Tree_SystemInfo.Nodes("Node_PortableBattery").Nodes.Item(objItem.Caption).Nodes.Add("Availability: " & objItem.Availability, "Availability: " & objItem.Availability, 15, 15)

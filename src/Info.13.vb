@@ -22,10 +22,11 @@ Partial Public Class Info
             ' branch can end up missing entries without warning.
             On Error Resume Next
             ' The caption is the branch key, and every later line finds the branch by that key.
-            ' With duplicate captions, or on a second call (nothing is cleared first), the lookups
-            ' return the first matching branch, so later entries pile up under it. "Node_Drives"
-            ' must already be a top-level node; if it is not, every line fails silently and
-            ' nothing is added.
+            ' The lookups return the first matching branch, so an earlier drive with the same
+            ' caption gives its key up first (nothing is cleared first, so a second call adds the
+            ' drives again). "Node_Drives" must already be a top-level node; if it is not, every
+            ' line fails silently and nothing is added.
+            If Info.Tree_SystemInfo.Nodes("Node_Drives").Nodes.ContainsKey(objItem.Caption) Then Info.Tree_SystemInfo.Nodes("Node_Drives").Nodes(objItem.Caption).Name = ""
             Info.Tree_SystemInfo.Nodes("Node_Drives").Nodes.Add(objItem.Caption, objItem.Caption)
             ' Goes through the default Info instance, not Me. The order of these lines is the
             ' order the entries appear under the branch.

@@ -19,9 +19,10 @@ Partial Public Class Info
             ' Any failure skips the rest of that module only. Lines added before the failure stay,
             ' so a module can appear with only some of its details.
             Try
-                ' The module node's key is its bank label. If two modules share a label, both are
-                ' added, but every later lookup returns the first one, so the second module's
-                ' details end up under the first node.
+                ' The module node's key is its bank label. Every later lookup returns the first
+                ' node with that key, so an earlier module with the same label gives its key up
+                ' first.
+                If Me.Tree_SystemInfo.Nodes.Item("Node_Ram").Nodes.ContainsKey(objItem.BankLabel) Then Me.Tree_SystemInfo.Nodes.Item("Node_Ram").Nodes.Item(objItem.BankLabel).Name = ""
                 Me.Tree_SystemInfo.Nodes.Item("Node_Ram").Nodes.Add(objItem.BankLabel, objItem.BankLabel)
                 Me.Tree_SystemInfo.Nodes.Item("Node_Ram").Nodes.Item(objItem.BankLabel).Nodes.Add(
                     "Bank Label: " & objItem.BankLabel)

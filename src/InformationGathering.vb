@@ -23,9 +23,10 @@ Partial Public Class Info
             ' drops only that node. The colon-joined statements on the next line are skipped one
             ' by one.
             On Error Resume Next
-            ' The Caption is both the key and the text, and later lines find the drive by it.
-            ' Drives sharing a Caption, or nodes from an earlier call, put their details under the
-            ' first node with that key.
+            ' The Caption is both the key and the text, and later lines find the drive by it. The
+            ' lookup returns the first node with that key, so an earlier drive with the same
+            ' Caption, or from an earlier call, gives its key up first.
+            If My.Forms.Info.Tree_SystemInfo.Nodes("Node_Drives").Nodes.ContainsKey(disk.Caption) Then My.Forms.Info.Tree_SystemInfo.Nodes("Node_Drives").Nodes.Item(disk.Caption).Name = ""
             My.Forms.Info.Tree_SystemInfo.Nodes("Node_Drives").Nodes.Add(disk.Caption, disk.Caption) : My.Forms.Info.Tree_SystemInfo.Nodes("Node_Drives").Nodes.Item(disk.Caption).Nodes.Add("BytesPerSector: " & disk.BytesPerSector & " bytes") : My.Forms.Info.Tree_SystemInfo.Nodes("Node_Drives").Nodes.Item(disk.Caption).Nodes.Add("Capabilities: " & disk.Capabilities)
             My.Forms.Info.Tree_SystemInfo.Nodes("Node_Drives").Nodes.Item(disk.Caption).Nodes.Add("CapabilityDescriptions: " & disk.CapabilityDescriptions)
             My.Forms.Info.Tree_SystemInfo.Nodes("Node_Drives").Nodes.Item(disk.Caption).Nodes.Add("CompressionMethod: " & disk.CompressionMethod)
