@@ -108,7 +108,7 @@ Partial Public Class Info
             Case "190" : ritorno = "K7"
             Case "200" : ritorno = "IBM390"
             Case "201" : ritorno = "G4"
-            Case "202" : ritorno = "G6"
+            Case "202" : ritorno = "G5"
             Case "203" : ritorno = "G6"
             Case "204" : ritorno = "z/Architecture"
             Case "250" : ritorno = "i860"
