@@ -1001,6 +1001,8 @@ Public Class Cleaning
         Dim myFont As New Font("Microsoft Sans Serif", 10, FontStyle.Bold)
         ' Text is inset 5 pixels from the header's left and top edges.
         e.Graphics.DrawString(e.Header.Text, myFont, Brushes.White, e.Bounds.X + 5, e.Bounds.Y + 5, sf)
+        myFont.Dispose()
+        sf.Dispose()
     End Sub
     ''' <summary>
     ''' With OwnerDraw on, rows are not painted unless this handler and DrawSubItem ask for default

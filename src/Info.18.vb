@@ -415,6 +415,8 @@ Partial Public Class Info
                 Dim p = New Pen(b)
                 e.Graphics.FillRectangle(b, rc)
                 e.Graphics.DrawRectangle(p, 1, 0, rc.Width - 2, rc.Height - 1)
+                p.Dispose()
+                b.Dispose()
             End If
         End Sub
     End Class
