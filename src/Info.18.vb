@@ -81,11 +81,11 @@ Partial Public Class Info
         ' After a right-click on empty space nothing is selected, and the menu has no line to act on.
         If Tree_SystemInfo.SelectedNode Is Nothing Then Exit Sub
 
-        Dim CurrentLine As String = Tree_SystemInfo.SelectedNode.Text
+        Dim CurrentLine As String = Net.WebUtility.UrlEncode(Tree_SystemInfo.SelectedNode.Text)
 
-        ' Only spaces are changed, to "+", so several words become separate query terms. All other
-        ' characters go into the URL as they are. Replace with no match returns the text
-        ' unchanged, so the Contains test only skips the call.
+        ' UrlEncode changes spaces to "+", so several words become separate query terms, and
+        ' percent-encodes characters such as "&", "#" and "%" so they stay in the query. It leaves
+        ' no space, so the Contains test below finds none.
         If CurrentLine.Contains(" ") Then
 
             CurrentLine = CurrentLine.Replace(" ", "+")
@@ -101,7 +101,7 @@ Partial Public Class Info
 
         If Tree_SystemInfo.SelectedNode Is Nothing Then Exit Sub
 
-        Dim CurrentLine As String = Tree_SystemInfo.SelectedNode.Text
+        Dim CurrentLine As String = Net.WebUtility.UrlEncode(Tree_SystemInfo.SelectedNode.Text)
 
         If CurrentLine.Contains(" ") Then
 
@@ -117,7 +117,7 @@ Partial Public Class Info
 
         If Tree_SystemInfo.SelectedNode Is Nothing Then Exit Sub
 
-        Dim CurrentLine As String = Tree_SystemInfo.SelectedNode.Text
+        Dim CurrentLine As String = Net.WebUtility.UrlEncode(Tree_SystemInfo.SelectedNode.Text)
 
         If CurrentLine.Contains(" ") Then
 
@@ -133,7 +133,7 @@ Partial Public Class Info
 
         If Tree_SystemInfo.SelectedNode Is Nothing Then Exit Sub
 
-        Dim CurrentLine As String = Tree_SystemInfo.SelectedNode.Text
+        Dim CurrentLine As String = Net.WebUtility.UrlEncode(Tree_SystemInfo.SelectedNode.Text)
 
         If CurrentLine.Contains(" ") Then
 

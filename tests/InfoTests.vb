@@ -63,8 +63,8 @@ Public Class InfoTests
                        Engine.PerformClick()
                        Ui.WaitFor(Function() File.Exists(Opened) AndAlso File.ReadAllLines(Opened).Length = Before + 1)
                    Next
-                   Assert.Equal({"http://www.bing.com/search?q=Manufacturer:+Board+Maker", "https://duckduckgo.com/?q=Manufacturer:+Board+Maker",
-                                 "http://www.google.it/search?source=hp&q=Manufacturer:+Board+Maker", "https://search.yahoo.com/search?p=Manufacturer:+Board+Maker"},
+                   Assert.Equal({"http://www.bing.com/search?q=Manufacturer%3A+Board+Maker", "https://duckduckgo.com/?q=Manufacturer%3A+Board+Maker",
+                                 "http://www.google.it/search?source=hp&q=Manufacturer%3A+Board+Maker", "https://search.yahoo.com/search?p=Manufacturer%3A+Board+Maker"},
                                 File.ReadAllLines(Opened))
                End Sub)
     End Sub
