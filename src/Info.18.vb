@@ -278,13 +278,13 @@ Partial Public Class Info
 
         If Tree_SystemInfo.SelectedNode.Parent IsNot Nothing Then
 
-            ToFind &= vbNewLine & "<p>" & Tree_SystemInfo.SelectedNode.Parent.Text & "</p>"
+            ToFind &= vbNewLine & "<p>" & Net.WebUtility.HtmlEncode(Tree_SystemInfo.SelectedNode.Parent.Text) & "</p>"
 
             Dim ParentIndex As Integer = Tree_SystemInfo.SelectedNode.Parent.Index
 
             For i0 As Integer = 0 To Tree_SystemInfo.SelectedNode.Parent.Nodes.Count - 1
 
-                ToFind &= vbNewLine & "<p>" & Tree_SystemInfo.SelectedNode.Parent.Nodes(i0).Text & "</p>"
+                ToFind &= vbNewLine & "<p>" & Net.WebUtility.HtmlEncode(Tree_SystemInfo.SelectedNode.Parent.Nodes(i0).Text) & "</p>"
 
                 ' Nodes holds an empty collection even for a leaf, so this test passes and an
                 ' empty <ul></ul> pair is still written for entries without children.
@@ -294,7 +294,7 @@ Partial Public Class Info
 
                     For i1 As Integer = 0 To Tree_SystemInfo.SelectedNode.Parent.Nodes(i0).Nodes.Count - 1
 
-                        ToFind &= vbNewLine & "<li>" & Tree_SystemInfo.SelectedNode.Parent.Nodes(i0).Nodes(i1).Text & "</li>"
+                        ToFind &= vbNewLine & "<li>" & Net.WebUtility.HtmlEncode(Tree_SystemInfo.SelectedNode.Parent.Nodes(i0).Nodes(i1).Text) & "</li>"
 
                     Next
 
@@ -306,14 +306,14 @@ Partial Public Class Info
 
         Else
 
-            ToFind &= vbNewLine & "<p>" & Tree_SystemInfo.SelectedNode.Text & "</p>"
+            ToFind &= vbNewLine & "<p>" & Net.WebUtility.HtmlEncode(Tree_SystemInfo.SelectedNode.Text) & "</p>"
             SaveInfos.FileName = Tree_SystemInfo.SelectedNode.Text & ".html"
 
             Dim ParentIndex As Integer = Tree_SystemInfo.SelectedNode.Index
 
             For i0 As Integer = 0 To Tree_SystemInfo.SelectedNode.Nodes.Count - 1
 
-                ToFind &= vbNewLine & "<p>" & Tree_SystemInfo.SelectedNode.Nodes(i0).Text & "</p>"
+                ToFind &= vbNewLine & "<p>" & Net.WebUtility.HtmlEncode(Tree_SystemInfo.SelectedNode.Nodes(i0).Text) & "</p>"
 
                 If Tree_SystemInfo.SelectedNode.Nodes(i0).Nodes IsNot Nothing Then
 
@@ -321,7 +321,7 @@ Partial Public Class Info
 
                     For i1 As Integer = 0 To Tree_SystemInfo.SelectedNode.Nodes(i0).Nodes.Count - 1
 
-                        ToFind &= vbNewLine & "<li>" & Tree_SystemInfo.SelectedNode.Nodes(i0).Nodes(i1).Text & "</li>"
+                        ToFind &= vbNewLine & "<li>" & Net.WebUtility.HtmlEncode(Tree_SystemInfo.SelectedNode.Nodes(i0).Nodes(i1).Text) & "</li>"
 
                     Next
 
@@ -352,7 +352,7 @@ Partial Public Class Info
 
         For i As Integer = 0 To Tree_SystemInfo.Nodes.Count - 1
 
-            ToFind &= vbNewLine & "<p>" & Tree_SystemInfo.Nodes(i).Text & "</p>"
+            ToFind &= vbNewLine & "<p>" & Net.WebUtility.HtmlEncode(Tree_SystemInfo.Nodes(i).Text) & "</p>"
 
             If Tree_SystemInfo.Nodes(i).Nodes IsNot Nothing Then
 
@@ -360,7 +360,7 @@ Partial Public Class Info
 
                 For i1 As Integer = 0 To Tree_SystemInfo.Nodes(i).Nodes.Count - 1
 
-                    ToFind &= vbNewLine & "<li>" & Tree_SystemInfo.Nodes(i).Nodes(i1).Text & "</li>"
+                    ToFind &= vbNewLine & "<li>" & Net.WebUtility.HtmlEncode(Tree_SystemInfo.Nodes(i).Nodes(i1).Text) & "</li>"
 
                     If Tree_SystemInfo.Nodes(i).Nodes(i1).Nodes IsNot Nothing Then
 
@@ -368,7 +368,7 @@ Partial Public Class Info
 
                         For i2 As Integer = 0 To Tree_SystemInfo.Nodes(i).Nodes(i1).Nodes.Count - 1
 
-                            ToFind &= vbNewLine & "<li>" & Tree_SystemInfo.Nodes(i).Nodes(i1).Nodes(i2).Text & "</li>"
+                            ToFind &= vbNewLine & "<li>" & Net.WebUtility.HtmlEncode(Tree_SystemInfo.Nodes(i).Nodes(i1).Nodes(i2).Text) & "</li>"
 
                         Next
 
