@@ -43,17 +43,17 @@ Partial Class Info
 
             My.Forms.Info.Tree_SystemInfo.Nodes("Node_Printer").Nodes(Item.Name).Nodes.Add("Availability: " & Item.Availability)
 
-            My.Forms.Info.Tree_SystemInfo.Nodes("Node_Printer").Nodes(Item.Name).Nodes.Add("AvailableJobSheets: " & Item.AvailableJobSheets)
+            My.Forms.Info.Tree_SystemInfo.Nodes("Node_Printer").Nodes(Item.Name).Nodes.Add("AvailableJobSheets: " & Join(Item.AvailableJobSheets, ", "))
 
             My.Forms.Info.Tree_SystemInfo.Nodes("Node_Printer").Nodes(Item.Name).Nodes.Add("AveragePagesPerMinute: " & Item.AveragePagesPerMinute)
 
-            My.Forms.Info.Tree_SystemInfo.Nodes("Node_Printer").Nodes(Item.Name).Nodes.Add("Capabilities: " & Item.Capabilities)
+            My.Forms.Info.Tree_SystemInfo.Nodes("Node_Printer").Nodes(Item.Name).Nodes.Add("Capabilities: " & Join(Item.Capabilities, ", "))
 
-            My.Forms.Info.Tree_SystemInfo.Nodes("Node_Printer").Nodes(Item.Name).Nodes.Add("CapabilityDescriptions: " & Item.CapabilityDescriptions)
+            My.Forms.Info.Tree_SystemInfo.Nodes("Node_Printer").Nodes(Item.Name).Nodes.Add("CapabilityDescriptions: " & Join(Item.CapabilityDescriptions, ", "))
 
             My.Forms.Info.Tree_SystemInfo.Nodes("Node_Printer").Nodes(Item.Name).Nodes.Add("Caption: " & Item.Caption)
 
-            My.Forms.Info.Tree_SystemInfo.Nodes("Node_Printer").Nodes(Item.Name).Nodes.Add("CharSetsSupported: " & Item.CharSetsSupported)
+            My.Forms.Info.Tree_SystemInfo.Nodes("Node_Printer").Nodes(Item.Name).Nodes.Add("CharSetsSupported: " & Join(Item.CharSetsSupported, ", "))
 
             My.Forms.Info.Tree_SystemInfo.Nodes("Node_Printer").Nodes(Item.Name).Nodes.Add("Comment: " & Item.Comment)
 
@@ -63,7 +63,7 @@ Partial Class Info
 
             My.Forms.Info.Tree_SystemInfo.Nodes("Node_Printer").Nodes(Item.Name).Nodes.Add("CreationClassName: " & Item.CreationClassName)
 
-            My.Forms.Info.Tree_SystemInfo.Nodes("Node_Printer").Nodes(Item.Name).Nodes.Add("CurrentCapabilities: " & Item.CurrentCapabilities)
+            My.Forms.Info.Tree_SystemInfo.Nodes("Node_Printer").Nodes(Item.Name).Nodes.Add("CurrentCapabilities: " & Join(Item.CurrentCapabilities, ", "))
 
             My.Forms.Info.Tree_SystemInfo.Nodes("Node_Printer").Nodes(Item.Name).Nodes.Add("CurrentCharSet: " & Item.CurrentCharSet)
 
@@ -78,7 +78,7 @@ Partial Class Info
             ' Boolean properties are concatenated as "True" or "False".
             My.Forms.Info.Tree_SystemInfo.Nodes("Node_Printer").Nodes(Item.Name).Nodes.Add("Default: " & Item.Default)
 
-            My.Forms.Info.Tree_SystemInfo.Nodes("Node_Printer").Nodes(Item.Name).Nodes.Add("DefaultCapabilities: " & Item.DefaultCapabilities)
+            My.Forms.Info.Tree_SystemInfo.Nodes("Node_Printer").Nodes(Item.Name).Nodes.Add("DefaultCapabilities: " & Join(Item.DefaultCapabilities, ", "))
 
             My.Forms.Info.Tree_SystemInfo.Nodes("Node_Printer").Nodes(Item.Name).Nodes.Add("DefaultCopies: " & Item.DefaultCopies)
 
@@ -130,7 +130,7 @@ Partial Class Info
 
             My.Forms.Info.Tree_SystemInfo.Nodes("Node_Printer").Nodes(Item.Name).Nodes.Add("KeepPrintedJobs: " & Item.KeepPrintedJobs)
 
-            My.Forms.Info.Tree_SystemInfo.Nodes("Node_Printer").Nodes(Item.Name).Nodes.Add("LanguagesSupported: " & Item.LanguagesSupported)
+            My.Forms.Info.Tree_SystemInfo.Nodes("Node_Printer").Nodes(Item.Name).Nodes.Add("LanguagesSupported: " & Join(Item.LanguagesSupported, ", "))
 
             My.Forms.Info.Tree_SystemInfo.Nodes("Node_Printer").Nodes(Item.Name).Nodes.Add("LastErrorCode: " & Item.LastErrorCode)
 
@@ -146,15 +146,15 @@ Partial Class Info
 
             My.Forms.Info.Tree_SystemInfo.Nodes("Node_Printer").Nodes(Item.Name).Nodes.Add("MaxSizeSupported: " & Item.MaxSizeSupported)
 
-            My.Forms.Info.Tree_SystemInfo.Nodes("Node_Printer").Nodes(Item.Name).Nodes.Add("MimeTypesSupported: " & Item.MimeTypesSupported)
+            My.Forms.Info.Tree_SystemInfo.Nodes("Node_Printer").Nodes(Item.Name).Nodes.Add("MimeTypesSupported: " & Join(Item.MimeTypesSupported, ", "))
 
-            My.Forms.Info.Tree_SystemInfo.Nodes("Node_Printer").Nodes(Item.Name).Nodes.Add("NaturalLanguagesSupported: " & Item.NaturalLanguagesSupported)
+            My.Forms.Info.Tree_SystemInfo.Nodes("Node_Printer").Nodes(Item.Name).Nodes.Add("NaturalLanguagesSupported: " & Join(Item.NaturalLanguagesSupported, ", "))
 
             My.Forms.Info.Tree_SystemInfo.Nodes("Node_Printer").Nodes(Item.Name).Nodes.Add("Network: " & Item.Network)
 
-            My.Forms.Info.Tree_SystemInfo.Nodes("Node_Printer").Nodes(Item.Name).Nodes.Add("PaperSizesSupported: " & Item.PaperSizesSupported)
+            My.Forms.Info.Tree_SystemInfo.Nodes("Node_Printer").Nodes(Item.Name).Nodes.Add("PaperSizesSupported: " & Join(Item.PaperSizesSupported, ", "))
 
-            My.Forms.Info.Tree_SystemInfo.Nodes("Node_Printer").Nodes(Item.Name).Nodes.Add("PaperTypesAvailable: " & Item.PaperTypesAvailable)
+            My.Forms.Info.Tree_SystemInfo.Nodes("Node_Printer").Nodes(Item.Name).Nodes.Add("PaperTypesAvailable: " & Join(Item.PaperTypesAvailable, ", "))
 
             My.Forms.Info.Tree_SystemInfo.Nodes("Node_Printer").Nodes(Item.Name).Nodes.Add("Parameters: " & Item.Parameters)
 
@@ -162,11 +162,11 @@ Partial Class Info
 
             My.Forms.Info.Tree_SystemInfo.Nodes("Node_Printer").Nodes(Item.Name).Nodes.Add("PortName: " & Item.PortName)
 
-            My.Forms.Info.Tree_SystemInfo.Nodes("Node_Printer").Nodes(Item.Name).Nodes.Add("PowerManagementCapabilities: " & Item.PowerManagementCapabilities)
+            My.Forms.Info.Tree_SystemInfo.Nodes("Node_Printer").Nodes(Item.Name).Nodes.Add("PowerManagementCapabilities: " & Join(Item.PowerManagementCapabilities, ", "))
 
             My.Forms.Info.Tree_SystemInfo.Nodes("Node_Printer").Nodes(Item.Name).Nodes.Add("PowerManagementSupported: " & Item.PowerManagementSupported)
 
-            My.Forms.Info.Tree_SystemInfo.Nodes("Node_Printer").Nodes(Item.Name).Nodes.Add("PrinterPaperNames: " & Item.PrinterPaperNames)
+            My.Forms.Info.Tree_SystemInfo.Nodes("Node_Printer").Nodes(Item.Name).Nodes.Add("PrinterPaperNames: " & Join(Item.PrinterPaperNames, ", "))
 
             My.Forms.Info.Tree_SystemInfo.Nodes("Node_Printer").Nodes(Item.Name).Nodes.Add("PrinterState: " & Item.PrinterState)
 

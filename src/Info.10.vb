@@ -62,9 +62,8 @@ Partial Public Class Info
             Info.Tree_SystemInfo.Nodes("Node_Battery").Nodes.Item(obj.Caption).Nodes.Add("MaxRechargeTime: " & obj.MaxRechargeTime, "MaxRechargeTime: " & obj.MaxRechargeTime, 15, 15)
             Info.Tree_SystemInfo.Nodes("Node_Battery").Nodes.Item(obj.Caption).Nodes.Add("Name: " & obj.Name, "Name: " & obj.Name, 15, 15)
             Info.Tree_SystemInfo.Nodes("Node_Battery").Nodes.Item(obj.Caption).Nodes.Add("PNPDeviceID: " & obj.PNPDeviceID, "PNPDeviceID: " & obj.PNPDeviceID, 15, 15)
-            ' If a value cannot be joined to text, the error handler skips this line and its node
-            ' is not added.
-            Info.Tree_SystemInfo.Nodes("Node_Battery").Nodes.Item(obj.Caption).Nodes.Add("PowerManagementCapabilities: " & obj.PowerManagementCapabilities, "PowerManagementCapabilities: " & obj.PowerManagementCapabilities, 15, 15)
+            ' The value is an array, so Join lists its elements before they are joined to text.
+            Info.Tree_SystemInfo.Nodes("Node_Battery").Nodes.Item(obj.Caption).Nodes.Add("PowerManagementCapabilities: " & Join(obj.PowerManagementCapabilities, ", "), "PowerManagementCapabilities: " & Join(obj.PowerManagementCapabilities, ", "), 15, 15)
             Info.Tree_SystemInfo.Nodes("Node_Battery").Nodes.Item(obj.Caption).Nodes.Add("PowerManagementSupported: " & obj.PowerManagementSupported, "PowerManagementSupported: " & obj.PowerManagementSupported, 15, 15)
             Info.Tree_SystemInfo.Nodes("Node_Battery").Nodes.Item(obj.Caption).Nodes.Add("SmartBatteryVersion: " & obj.SmartBatteryVersion, "SmartBatteryVersion: " & obj.SmartBatteryVersion, 15, 15)
             Info.Tree_SystemInfo.Nodes("Node_Battery").Nodes.Item(obj.Caption).Nodes.Add("StatusInfo: " & obj.StatusInfo, "StatusInfo: " & obj.StatusInfo, 15, 15)

@@ -62,7 +62,7 @@ Partial Public Class Info
             Info.Tree_SystemInfo.Nodes("Node_PortableBattery").Nodes.Item(objItem.Caption).Nodes.Add("MaxRechargeTime: " & objItem.MaxRechargeTime, "MaxRechargeTime: " & objItem.MaxRechargeTime, 15, 15)
             Info.Tree_SystemInfo.Nodes("Node_PortableBattery").Nodes.Item(objItem.Caption).Nodes.Add("Name: " & objItem.Name, "Name: " & objItem.Name, 15, 15)
             Info.Tree_SystemInfo.Nodes("Node_PortableBattery").Nodes.Item(objItem.Caption).Nodes.Add("PNPDeviceID: " & objItem.PNPDeviceID, "PNPDeviceID: " & objItem.PNPDeviceID, 15, 15)
-            Info.Tree_SystemInfo.Nodes("Node_PortableBattery").Nodes.Item(objItem.Caption).Nodes.Add("PowerManagementCapabilities: " & objItem.PowerManagementCapabilities, "PowerManagementCapabilities: " & objItem.PowerManagementCapabilities, 15, 15)
+            Info.Tree_SystemInfo.Nodes("Node_PortableBattery").Nodes.Item(objItem.Caption).Nodes.Add("PowerManagementCapabilities: " & Join(objItem.PowerManagementCapabilities, ", "), "PowerManagementCapabilities: " & Join(objItem.PowerManagementCapabilities, ", "), 15, 15)
             Info.Tree_SystemInfo.Nodes("Node_PortableBattery").Nodes.Item(objItem.Caption).Nodes.Add("PowerManagementSupported: " & objItem.PowerManagementSupported, "PowerManagementSupported: " & objItem.PowerManagementSupported, 15, 15)
             Info.Tree_SystemInfo.Nodes("Node_PortableBattery").Nodes.Item(objItem.Caption).Nodes.Add("SmartBatteryVersion: " & objItem.SmartBatteryVersion, "SmartBatteryVersion: " & objItem.SmartBatteryVersion, 15, 15)
             Info.Tree_SystemInfo.Nodes("Node_PortableBattery").Nodes.Item(objItem.Caption).Nodes.Add("StatusInfo: " & objItem.StatusInfo, "StatusInfo: " & objItem.StatusInfo, 15, 15)

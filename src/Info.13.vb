@@ -18,8 +18,8 @@ Partial Public Class Info
         Dim filesize As New filesize.filesize
         For Each objItem In colItems
             ' Once reached, this stays in force for the rest of the procedure. Any line that
-            ' throws, such as a property value that cannot be joined to text, is skipped, so a
-            ' branch can end up missing entries without warning.
+            ' throws, such as a property the drive does not report, is skipped, so a branch can
+            ' end up missing entries without warning. Array properties go through Join.
             On Error Resume Next
             ' The caption is the branch key, and every later line finds the branch by that key.
             ' The lookups return the first matching branch, so an earlier drive with the same
@@ -31,8 +31,8 @@ Partial Public Class Info
             ' Goes through the default Info instance, not Me. The order of these lines is the
             ' order the entries appear under the branch.
             Info.Tree_SystemInfo.Nodes("Node_Drives").Nodes(objItem.Caption).Nodes.Add("Availability: " & objItem.Availability)
-            Info.Tree_SystemInfo.Nodes("Node_Drives").Nodes(objItem.Caption).Nodes.Add("Capabilities: " & objItem.Capabilities)
-            Info.Tree_SystemInfo.Nodes("Node_Drives").Nodes(objItem.Caption).Nodes.Add("CapabilityDescriptions: " & objItem.CapabilityDescriptions)
+            Info.Tree_SystemInfo.Nodes("Node_Drives").Nodes(objItem.Caption).Nodes.Add("Capabilities: " & Join(objItem.Capabilities, ", "))
+            Info.Tree_SystemInfo.Nodes("Node_Drives").Nodes(objItem.Caption).Nodes.Add("CapabilityDescriptions: " & Join(objItem.CapabilityDescriptions, ", "))
             Info.Tree_SystemInfo.Nodes("Node_Drives").Nodes(objItem.Caption).Nodes.Add("CompressionMethod: " & objItem.CompressionMethod)
             Info.Tree_SystemInfo.Nodes("Node_Drives").Nodes(objItem.Caption).Nodes.Add("ConfigManagerErrorCode: " & objItem.ConfigManagerErrorCode)
             Info.Tree_SystemInfo.Nodes("Node_Drives").Nodes(objItem.Caption).Nodes.Add("DefaultBlockSize: " & objItem.DefaultBlockSize)
@@ -57,7 +57,7 @@ Partial Public Class Info
             Info.Tree_SystemInfo.Nodes("Node_Drives").Nodes(objItem.Caption).Nodes.Add("NeedsCleaning: " & objItem.NeedsCleaning)
             Info.Tree_SystemInfo.Nodes("Node_Drives").Nodes(objItem.Caption).Nodes.Add("NumberOfMediaSupported: " & objItem.NumberOfMediaSupported)
             Info.Tree_SystemInfo.Nodes("Node_Drives").Nodes(objItem.Caption).Nodes.Add("Partitions: " & objItem.Partitions)
-            Info.Tree_SystemInfo.Nodes("Node_Drives").Nodes(objItem.Caption).Nodes.Add("PowerManagementCapabilities: " & objItem.PowerManagementCapabilities)
+            Info.Tree_SystemInfo.Nodes("Node_Drives").Nodes(objItem.Caption).Nodes.Add("PowerManagementCapabilities: " & Join(objItem.PowerManagementCapabilities, ", "))
             Info.Tree_SystemInfo.Nodes("Node_Drives").Nodes(objItem.Caption).Nodes.Add("PowerManagementSupported: " & objItem.PowerManagementSupported)
             Info.Tree_SystemInfo.Nodes("Node_Drives").Nodes(objItem.Caption).Nodes.Add("RevisionLevel: " & objItem.RevisionLevel)
             Info.Tree_SystemInfo.Nodes("Node_Drives").Nodes(objItem.Caption).Nodes.Add("SCSIBus: " & objItem.SCSIBus)

@@ -19,16 +19,16 @@ Partial Public Class Info
         Dim fs As New filesize.filesize
         For Each disk In disks
             ' From here on, a failing statement is skipped and the next one runs. A misspelled
-            ' property, a value that cannot be joined to a string, or a missing Node_Drives branch
-            ' drops only that node. The colon-joined statements on the next line are skipped one
+            ' property or a missing Node_Drives branch drops only that node; array properties go
+            ' through Join. The colon-joined statements on the next line are skipped one
             ' by one.
             On Error Resume Next
             ' The Caption is both the key and the text, and later lines find the drive by it. The
             ' lookup returns the first node with that key, so an earlier drive with the same
             ' Caption, or from an earlier call, gives its key up first.
             If My.Forms.Info.Tree_SystemInfo.Nodes("Node_Drives").Nodes.ContainsKey(disk.Caption) Then My.Forms.Info.Tree_SystemInfo.Nodes("Node_Drives").Nodes.Item(disk.Caption).Name = ""
-            My.Forms.Info.Tree_SystemInfo.Nodes("Node_Drives").Nodes.Add(disk.Caption, disk.Caption) : My.Forms.Info.Tree_SystemInfo.Nodes("Node_Drives").Nodes.Item(disk.Caption).Nodes.Add("BytesPerSector: " & disk.BytesPerSector & " bytes") : My.Forms.Info.Tree_SystemInfo.Nodes("Node_Drives").Nodes.Item(disk.Caption).Nodes.Add("Capabilities: " & disk.Capabilities)
-            My.Forms.Info.Tree_SystemInfo.Nodes("Node_Drives").Nodes.Item(disk.Caption).Nodes.Add("CapabilityDescriptions: " & disk.CapabilityDescriptions)
+            My.Forms.Info.Tree_SystemInfo.Nodes("Node_Drives").Nodes.Add(disk.Caption, disk.Caption) : My.Forms.Info.Tree_SystemInfo.Nodes("Node_Drives").Nodes.Item(disk.Caption).Nodes.Add("BytesPerSector: " & disk.BytesPerSector & " bytes") : My.Forms.Info.Tree_SystemInfo.Nodes("Node_Drives").Nodes.Item(disk.Caption).Nodes.Add("Capabilities: " & Join(disk.Capabilities, ", "))
+            My.Forms.Info.Tree_SystemInfo.Nodes("Node_Drives").Nodes.Item(disk.Caption).Nodes.Add("CapabilityDescriptions: " & Join(disk.CapabilityDescriptions, ", "))
             My.Forms.Info.Tree_SystemInfo.Nodes("Node_Drives").Nodes.Item(disk.Caption).Nodes.Add("CompressionMethod: " & disk.CompressionMethod)
             My.Forms.Info.Tree_SystemInfo.Nodes("Node_Drives").Nodes.Item(disk.Caption).Nodes.Add("ConfigManagerErrorCode: " & disk.ConfigManagerErrorCode)
             My.Forms.Info.Tree_SystemInfo.Nodes("Node_Drives").Nodes.Item(disk.Caption).Nodes.Add("DefaultBlockSize: " & disk.DefaultBlockSize)
@@ -49,7 +49,7 @@ Partial Public Class Info
             My.Forms.Info.Tree_SystemInfo.Nodes("Node_Drives").Nodes.Item(disk.Caption).Nodes.Add("NeedsCleaning: " & disk.NeedsCleaning)
             My.Forms.Info.Tree_SystemInfo.Nodes("Node_Drives").Nodes.Item(disk.Caption).Nodes.Add("NumberOfMediaSupported: " & disk.NumberOfMediaSupported)
             My.Forms.Info.Tree_SystemInfo.Nodes("Node_Drives").Nodes.Item(disk.Caption).Nodes.Add("Partitions: " & disk.Partitions)
-            My.Forms.Info.Tree_SystemInfo.Nodes("Node_Drives").Nodes.Item(disk.Caption).Nodes.Add("PowerManagementCapabilities: " & disk.PowerManagementCapabilities)
+            My.Forms.Info.Tree_SystemInfo.Nodes("Node_Drives").Nodes.Item(disk.Caption).Nodes.Add("PowerManagementCapabilities: " & Join(disk.PowerManagementCapabilities, ", "))
             My.Forms.Info.Tree_SystemInfo.Nodes("Node_Drives").Nodes.Item(disk.Caption).Nodes.Add("PowerManagementSupported: " & disk.PowerManagementSupported)
             My.Forms.Info.Tree_SystemInfo.Nodes("Node_Drives").Nodes.Item(disk.Caption).Nodes.Add("SCSIBus: " & disk.SCSIBus)
             My.Forms.Info.Tree_SystemInfo.Nodes("Node_Drives").Nodes.Item(disk.Caption).Nodes.Add("SCSILogicalUnit: " & disk.SCSILogicalUnit)

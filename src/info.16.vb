@@ -97,7 +97,7 @@ Partial Public Class Info
                 .Nodes.Add("NetEnabled: " & objItem.NetEnabled)
             End With
             With Info.Tree_SystemInfo.Nodes("Node_EthernetCard").Nodes.Item(objItem.Name)
-                .Nodes.Add("NetworkAddresses: " & objItem.NetworkAddresses)
+                .Nodes.Add("NetworkAddresses: " & Join(objItem.NetworkAddresses, ", "))
             End With
             With Info.Tree_SystemInfo.Nodes("Node_EthernetCard").Nodes.Item(objItem.Name)
                 .Nodes.Add("PermanentAddress: " & objItem.PermanentAddress)
