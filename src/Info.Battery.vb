@@ -24,11 +24,11 @@ Partial Public Class Info
         ' the caller's identity. The call is late-bound, so property names below are checked only
         ' at run time.
         wmi = GetObject("winmgmts:{impersonationLevel=impersonate}!\\" & strComputer & "\root\cimv2")
-        Dim value As Object
+        Dim batteries As Object
         ' On a machine with no battery the result set is empty, the loop never runs, and
         ' Node_Battery keeps whatever children it already had.
-        value = wmi.ExecQuery("Select * from Win32_Battery")
-        For Each obj In value
+        batteries = wmi.ExecQuery("Select * from Win32_Battery")
+        For Each obj In batteries
             ' This stays in force for the rest of the method, so a failing line skips only that
             ' one node and the loop goes on to the next property and the next battery.
             On Error Resume Next

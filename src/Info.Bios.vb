@@ -7,15 +7,15 @@ Partial Public Class Info
     ''' </summary>
     Public Sub GetBiosInfo()
         Dim Manageclass As String = String.Empty
-        Dim search As String = "."
+        Dim computer As String = "."
 
         ' The "." in the moniker is the local machine; "impersonate" runs the query under the
         ' caller's identity in root\cimv2.
-        Dim objWMI As Object = GetObject("winmgmts:{impersonationLevel=impersonate}!\\" & search & "\root\cimv2", Nothing)
+        Dim objWMI As Object = GetObject("winmgmts:{impersonationLevel=impersonate}!\\" & computer & "\root\cimv2", Nothing)
         ' Each returned instance is handled the same way, so several instances give repeated
         ' entries under the same branch.
-        Dim disks As Object = objWMI.ExecQuery("Select * from Win32_BIOS")
-        For Each obj In disks
+        Dim bioses As Object = objWMI.ExecQuery("Select * from Win32_BIOS")
+        For Each obj In bioses
             ' The Try sits inside the loop, so a failure on one instance stops only that
             ' instance's remaining entries. Nodes already added stay, and the next instance is
             ' still processed.

@@ -7,7 +7,7 @@ Imports Microsoft.VisualBasic.ApplicationServices
 Partial Public Class Info
     Inherits System.Windows.Forms.Form
 
-    Public Sub GetKeybordInfo()
+    Public Sub GetKeyboardInfo()
         Dim strComputer As String
         ' "." makes the WMI moniker address the local computer.
         strComputer = "."

@@ -149,26 +149,26 @@ Partial Public Class Info
 
         If Tree_SystemInfo.SelectedNode Is Nothing Then Exit Sub
 
-        Dim ToFind As String = "--- ZALVARA SYSTEM CLEANER | SYSTEM INFOS ---"
+        Dim ExportText As String = "--- ZALVARA SYSTEM CLEANER | SYSTEM INFOS ---"
 
         ' With a child node selected, the whole parent group is exported, the selected node and
         ' its siblings alike, two levels deep. FileName is not set on this path, so the dialog
         ' offers whatever name the last export left.
         If Tree_SystemInfo.SelectedNode.Parent IsNot Nothing Then
 
-            ToFind &= vbNewLine & Tree_SystemInfo.SelectedNode.Parent.Text
+            ExportText &= vbNewLine & Tree_SystemInfo.SelectedNode.Parent.Text
 
             Dim ParentIndex As Integer = Tree_SystemInfo.SelectedNode.Parent.Index
 
             For i0 As Integer = 0 To Tree_SystemInfo.SelectedNode.Parent.Nodes.Count - 1
 
-                ToFind &= vbNewLine & Tree_SystemInfo.SelectedNode.Parent.Nodes(i0).Text
+                ExportText &= vbNewLine & Tree_SystemInfo.SelectedNode.Parent.Nodes(i0).Text
 
                 If Tree_SystemInfo.SelectedNode.Parent.Nodes(i0).Nodes IsNot Nothing Then
 
                     For i1 As Integer = 0 To Tree_SystemInfo.SelectedNode.Parent.Nodes(i0).Nodes.Count - 1
 
-                        ToFind &= vbNewLine & "  " & Tree_SystemInfo.SelectedNode.Parent.Nodes(i0).Nodes(i1).Text
+                        ExportText &= vbNewLine & "  " & Tree_SystemInfo.SelectedNode.Parent.Nodes(i0).Nodes(i1).Text
 
                     Next
 
@@ -178,20 +178,20 @@ Partial Public Class Info
 
         Else
 
-            ToFind &= vbNewLine & Tree_SystemInfo.SelectedNode.Text
+            ExportText &= vbNewLine & Tree_SystemInfo.SelectedNode.Text
             SaveInfos.FileName = Tree_SystemInfo.SelectedNode.Text & ".txt"
 
             Dim ParentIndex As Integer = Tree_SystemInfo.SelectedNode.Index
 
             For i0 As Integer = 0 To Tree_SystemInfo.SelectedNode.Nodes.Count - 1
 
-                ToFind &= vbNewLine & Tree_SystemInfo.SelectedNode.Nodes(i0).Text
+                ExportText &= vbNewLine & Tree_SystemInfo.SelectedNode.Nodes(i0).Text
 
                 If Tree_SystemInfo.SelectedNode.Nodes(i0).Nodes IsNot Nothing Then
 
                     For i1 As Integer = 0 To Tree_SystemInfo.SelectedNode.Nodes(i0).Nodes.Count - 1
 
-                        ToFind &= vbNewLine & "  " & Tree_SystemInfo.SelectedNode.Nodes(i0).Nodes(i1).Text
+                        ExportText &= vbNewLine & "  " & Tree_SystemInfo.SelectedNode.Nodes(i0).Nodes(i1).Text
 
                     Next
 
@@ -205,7 +205,7 @@ Partial Public Class Info
 
             ' The False argument means an existing file at the chosen path is overwritten, not
             ' appended to.
-            My.Computer.FileSystem.WriteAllText(SaveInfos.FileName, ToFind, False)
+            My.Computer.FileSystem.WriteAllText(SaveInfos.FileName, ExportText, False)
 
         End If
 
@@ -226,11 +226,11 @@ Partial Public Class Info
 
     Private Sub menu_ExportAll_Click(sender As Object, e As EventArgs) Handles menu_ExportAll.Click
 
-        Dim ToFind As String
+        Dim ExportText As String
 
         ' The header ends with a newline and every entry begins with one, so a blank line
         ' separates the header from the first group.
-        ToFind = "--- ZALVARA SYSTEM CLEANER | SYSTEM INFOS ---" & vbNewLine
+        ExportText = "--- ZALVARA SYSTEM CLEANER | SYSTEM INFOS ---" & vbNewLine
         SaveInfos.FileName = "My System Infos.txt"
 
         ' Exports three levels. Roots have no indent, children get two spaces and grandchildren
@@ -238,19 +238,19 @@ Partial Public Class Info
         ' x64" on separate lines.
         For i As Integer = 0 To Tree_SystemInfo.Nodes.Count - 1
 
-            ToFind &= vbNewLine & Tree_SystemInfo.Nodes(i).Text
+            ExportText &= vbNewLine & Tree_SystemInfo.Nodes(i).Text
 
             If Tree_SystemInfo.Nodes(i).Nodes IsNot Nothing Then
 
                 For i1 As Integer = 0 To Tree_SystemInfo.Nodes(i).Nodes.Count - 1
 
-                    ToFind &= vbNewLine & "  " & Tree_SystemInfo.Nodes(i).Nodes(i1).Text
+                    ExportText &= vbNewLine & "  " & Tree_SystemInfo.Nodes(i).Nodes(i1).Text
 
                     If Tree_SystemInfo.Nodes(i).Nodes(i1).Nodes IsNot Nothing Then
 
                         For i2 As Integer = 0 To Tree_SystemInfo.Nodes(i).Nodes(i1).Nodes.Count - 1
 
-                            ToFind &= vbNewLine & "    " & Tree_SystemInfo.Nodes(i).Nodes(i1).Nodes(i2).Text
+                            ExportText &= vbNewLine & "    " & Tree_SystemInfo.Nodes(i).Nodes(i1).Nodes(i2).Text
 
                         Next
 
@@ -264,7 +264,7 @@ Partial Public Class Info
 
         If SaveInfos.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
-            My.Computer.FileSystem.WriteAllText(SaveInfos.FileName, ToFind, False)
+            My.Computer.FileSystem.WriteAllText(SaveInfos.FileName, ExportText, False)
 
         End If
 
@@ -274,31 +274,31 @@ Partial Public Class Info
 
         If Tree_SystemInfo.SelectedNode Is Nothing Then Exit Sub
 
-        Dim ToFind As String = "<html>" & vbNewLine & "<head><title>Zalvara System Cleaner | System Info</title> </head>" & vbNewLine & "<body> <h1>ZALVARA SYSTEM CLEANER | SYSTEM INFOS</h1>"
+        Dim ExportText As String = "<html>" & vbNewLine & "<head><title>Zalvara System Cleaner | System Info</title> </head>" & vbNewLine & "<body> <h1>ZALVARA SYSTEM CLEANER | SYSTEM INFOS</h1>"
 
         If Tree_SystemInfo.SelectedNode.Parent IsNot Nothing Then
 
-            ToFind &= vbNewLine & "<p>" & Net.WebUtility.HtmlEncode(Tree_SystemInfo.SelectedNode.Parent.Text) & "</p>"
+            ExportText &= vbNewLine & "<p>" & Net.WebUtility.HtmlEncode(Tree_SystemInfo.SelectedNode.Parent.Text) & "</p>"
 
             Dim ParentIndex As Integer = Tree_SystemInfo.SelectedNode.Parent.Index
 
             For i0 As Integer = 0 To Tree_SystemInfo.SelectedNode.Parent.Nodes.Count - 1
 
-                ToFind &= vbNewLine & "<p>" & Net.WebUtility.HtmlEncode(Tree_SystemInfo.SelectedNode.Parent.Nodes(i0).Text) & "</p>"
+                ExportText &= vbNewLine & "<p>" & Net.WebUtility.HtmlEncode(Tree_SystemInfo.SelectedNode.Parent.Nodes(i0).Text) & "</p>"
 
                 ' Nodes holds an empty collection even for a leaf, so this test passes and an
                 ' empty <ul></ul> pair is still written for entries without children.
                 If Tree_SystemInfo.SelectedNode.Parent.Nodes(i0).Nodes IsNot Nothing Then
 
-                    ToFind &= vbNewLine & "<ul>"
+                    ExportText &= vbNewLine & "<ul>"
 
                     For i1 As Integer = 0 To Tree_SystemInfo.SelectedNode.Parent.Nodes(i0).Nodes.Count - 1
 
-                        ToFind &= vbNewLine & "<li>" & Net.WebUtility.HtmlEncode(Tree_SystemInfo.SelectedNode.Parent.Nodes(i0).Nodes(i1).Text) & "</li>"
+                        ExportText &= vbNewLine & "<li>" & Net.WebUtility.HtmlEncode(Tree_SystemInfo.SelectedNode.Parent.Nodes(i0).Nodes(i1).Text) & "</li>"
 
                     Next
 
-                    ToFind &= vbNewLine & "</ul>"
+                    ExportText &= vbNewLine & "</ul>"
 
                 End If
 
@@ -306,26 +306,26 @@ Partial Public Class Info
 
         Else
 
-            ToFind &= vbNewLine & "<p>" & Net.WebUtility.HtmlEncode(Tree_SystemInfo.SelectedNode.Text) & "</p>"
+            ExportText &= vbNewLine & "<p>" & Net.WebUtility.HtmlEncode(Tree_SystemInfo.SelectedNode.Text) & "</p>"
             SaveInfos.FileName = Tree_SystemInfo.SelectedNode.Text & ".html"
 
             Dim ParentIndex As Integer = Tree_SystemInfo.SelectedNode.Index
 
             For i0 As Integer = 0 To Tree_SystemInfo.SelectedNode.Nodes.Count - 1
 
-                ToFind &= vbNewLine & "<p>" & Net.WebUtility.HtmlEncode(Tree_SystemInfo.SelectedNode.Nodes(i0).Text) & "</p>"
+                ExportText &= vbNewLine & "<p>" & Net.WebUtility.HtmlEncode(Tree_SystemInfo.SelectedNode.Nodes(i0).Text) & "</p>"
 
                 If Tree_SystemInfo.SelectedNode.Nodes(i0).Nodes IsNot Nothing Then
 
-                    ToFind &= vbNewLine & "<ul>"
+                    ExportText &= vbNewLine & "<ul>"
 
                     For i1 As Integer = 0 To Tree_SystemInfo.SelectedNode.Nodes(i0).Nodes.Count - 1
 
-                        ToFind &= vbNewLine & "<li>" & Net.WebUtility.HtmlEncode(Tree_SystemInfo.SelectedNode.Nodes(i0).Nodes(i1).Text) & "</li>"
+                        ExportText &= vbNewLine & "<li>" & Net.WebUtility.HtmlEncode(Tree_SystemInfo.SelectedNode.Nodes(i0).Nodes(i1).Text) & "</li>"
 
                     Next
 
-                    ToFind &= vbNewLine & "</ul>"
+                    ExportText &= vbNewLine & "</ul>"
 
                 End If
 
@@ -335,11 +335,11 @@ Partial Public Class Info
 
         ' The closing tags are added without a newline, so they follow the last list line
         ' directly.
-        ToFind &= "</body></html>"
+        ExportText &= "</body></html>"
 
         If SaveInfos.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
-            My.Computer.FileSystem.WriteAllText(SaveInfos.FileName, ToFind, False)
+            My.Computer.FileSystem.WriteAllText(SaveInfos.FileName, ExportText, False)
 
         End If
 
@@ -347,48 +347,48 @@ Partial Public Class Info
 
     Private Sub menu_exportHTMLAll_Click(sender As Object, e As EventArgs) Handles menu_exportHTMLAll.Click
 
-        Dim ToFind As String = "<html>" & vbNewLine & "<head><title>Zalvara System Cleaner | System Info</title> </head>" & vbNewLine & "<body>" & " <h1>ZALVARA SYSTEM CLEANER | SYSTEM INFOS</h1>" & vbNewLine
+        Dim ExportText As String = "<html>" & vbNewLine & "<head><title>Zalvara System Cleaner | System Info</title> </head>" & vbNewLine & "<body>" & " <h1>ZALVARA SYSTEM CLEANER | SYSTEM INFOS</h1>" & vbNewLine
         SaveInfos.FileName = "My System Infos.html"
 
         For i As Integer = 0 To Tree_SystemInfo.Nodes.Count - 1
 
-            ToFind &= vbNewLine & "<p>" & Net.WebUtility.HtmlEncode(Tree_SystemInfo.Nodes(i).Text) & "</p>"
+            ExportText &= vbNewLine & "<p>" & Net.WebUtility.HtmlEncode(Tree_SystemInfo.Nodes(i).Text) & "</p>"
 
             If Tree_SystemInfo.Nodes(i).Nodes IsNot Nothing Then
 
-                ToFind &= vbNewLine & "<ul>"
+                ExportText &= vbNewLine & "<ul>"
 
                 For i1 As Integer = 0 To Tree_SystemInfo.Nodes(i).Nodes.Count - 1
 
-                    ToFind &= vbNewLine & "<li>" & Net.WebUtility.HtmlEncode(Tree_SystemInfo.Nodes(i).Nodes(i1).Text) & "</li>"
+                    ExportText &= vbNewLine & "<li>" & Net.WebUtility.HtmlEncode(Tree_SystemInfo.Nodes(i).Nodes(i1).Text) & "</li>"
 
                     If Tree_SystemInfo.Nodes(i).Nodes(i1).Nodes IsNot Nothing Then
 
-                        ToFind &= vbNewLine & "<ul>"
+                        ExportText &= vbNewLine & "<ul>"
 
                         For i2 As Integer = 0 To Tree_SystemInfo.Nodes(i).Nodes(i1).Nodes.Count - 1
 
-                            ToFind &= vbNewLine & "<li>" & Net.WebUtility.HtmlEncode(Tree_SystemInfo.Nodes(i).Nodes(i1).Nodes(i2).Text) & "</li>"
+                            ExportText &= vbNewLine & "<li>" & Net.WebUtility.HtmlEncode(Tree_SystemInfo.Nodes(i).Nodes(i1).Nodes(i2).Text) & "</li>"
 
                         Next
 
-                        ToFind &= vbNewLine & "</ul>"
+                        ExportText &= vbNewLine & "</ul>"
 
                     End If
 
                 Next
 
-                ToFind &= vbNewLine & "</ul>"
+                ExportText &= vbNewLine & "</ul>"
 
             End If
 
         Next
 
-        ToFind &= "</body></html>"
+        ExportText &= "</body></html>"
 
         If SaveInfos.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
-            My.Computer.FileSystem.WriteAllText(SaveInfos.FileName, ToFind, False)
+            My.Computer.FileSystem.WriteAllText(SaveInfos.FileName, ExportText, False)
 
         End If
 

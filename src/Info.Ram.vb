@@ -8,7 +8,7 @@ Partial Public Class Info
     ''' Adds one child of the root node keyed "Node_Ram" for each memory module that WMI reports on
     ''' the local machine, with one line per detail beneath it.
     ''' </summary>
-    Public Sub GetRamId()
+    Public Sub GetRamInfo()
         Dim theHost As String = "."
         ' "." in the moniker means the local computer. The query and each item are late bound, so
         ' property names are only checked at run time.

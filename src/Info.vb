@@ -45,7 +45,7 @@ Partial Public Class Info
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Info))
         Me.Tree_SystemInfo = New System.Windows.Forms.TreeView()
         Me.menu_HWInfos = New System.Windows.Forms.ContextMenuStrip(Me.components)
-        Me.SearchOnGoogleToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.SearchToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.menu_SearchBing = New System.Windows.Forms.ToolStripMenuItem()
         Me.menu_SearchDuckDuckGo = New System.Windows.Forms.ToolStripMenuItem()
         Me.menu_SearchGoogle = New System.Windows.Forms.ToolStripMenuItem()
@@ -138,17 +138,17 @@ Partial Public Class Info
         'menu_HWInfos
         '
         Me.menu_HWInfos.BackColor = System.Drawing.Color.FromArgb(CType(CType(70, Byte), Integer), CType(CType(70, Byte), Integer), CType(CType(70, Byte), Integer))
-        Me.menu_HWInfos.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SearchOnGoogleToolStripMenuItem, Me.ExportToolStripMenuItem})
+        Me.menu_HWInfos.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SearchToolStripMenuItem, Me.ExportToolStripMenuItem})
         Me.menu_HWInfos.Name = "menu_HWInfos"
         Me.menu_HWInfos.Size = New System.Drawing.Size(119, 48)
         '
-        'SearchOnGoogleToolStripMenuItem
+        'SearchToolStripMenuItem
         '
-        Me.SearchOnGoogleToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.menu_SearchBing, Me.menu_SearchDuckDuckGo, Me.menu_SearchGoogle, Me.menu_SearchYahoo})
-        Me.SearchOnGoogleToolStripMenuItem.ForeColor = System.Drawing.Color.WhiteSmoke
-        Me.SearchOnGoogleToolStripMenuItem.Name = "SearchOnGoogleToolStripMenuItem"
-        Me.SearchOnGoogleToolStripMenuItem.Size = New System.Drawing.Size(118, 22)
-        Me.SearchOnGoogleToolStripMenuItem.Text = "Search..."
+        Me.SearchToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.menu_SearchBing, Me.menu_SearchDuckDuckGo, Me.menu_SearchGoogle, Me.menu_SearchYahoo})
+        Me.SearchToolStripMenuItem.ForeColor = System.Drawing.Color.WhiteSmoke
+        Me.SearchToolStripMenuItem.Name = "SearchToolStripMenuItem"
+        Me.SearchToolStripMenuItem.Size = New System.Drawing.Size(118, 22)
+        Me.SearchToolStripMenuItem.Text = "Search..."
         '
         'menu_SearchBing
         '
@@ -269,7 +269,7 @@ Partial Public Class Info
     Friend WithEvents Tree_SystemInfo As System.Windows.Forms.TreeView
     Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
     Friend WithEvents menu_HWInfos As System.Windows.Forms.ContextMenuStrip
-    Friend WithEvents SearchOnGoogleToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SearchToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ExportToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents menu_ExportSelected As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents menu_ExportAll As System.Windows.Forms.ToolStripMenuItem
@@ -289,7 +289,7 @@ Partial Public Class Info
 
         GetOSInfo()
         GetMotherboardInformations()
-        GetRamId()
+        GetRamInfo()
         GetProcessorInfo()
         GetBiosInfo()
         GetMonitorInfo()
@@ -300,7 +300,7 @@ Partial Public Class Info
         GetPortableBatteryInfo()
         GetDriveInfo()
         GetCDDriveInfo()
-        GetKeybordInfo()
+        GetKeyboardInfo()
         GetMouseInfo()
         GetNetworkInfo()
         GetPrinterInfo()
@@ -313,22 +313,22 @@ Partial Public Class Info
         Dim computer As String = "."
         ' The "." host targets the local machine. The query result is late-bound, so reading its
         ' properties on Object needs Option Strict Off.
-        Dim disks As Object = GetObject("winmgmts:" & _
+        Dim boards As Object = GetObject("winmgmts:" & _
                         "{impersonationLevel=impersonate}!\\" & computer & "\root\cimv2").ExecQuery("Select * from Win32_BaseBoard")
 
         ' If the query returns no rows, the node gets no children. Several boards append their
         ' lines one after another.
-        For Each disk As Object In disks
+        For Each board As Object In boards
             ' A failure partway through keeps the lines already added and skips only the rest of
             ' that board.
             Try
                 ' The lookup uses the "Node_Motherboard" name set in InitializeComponent. If that
                 ' node is renamed, this returns Nothing and the catch below swallows the error,
                 ' leaving the node silently empty.
-                Me.Tree_SystemInfo.Nodes("Node_Motherboard").Nodes.Add("Manufacturer: " & disk.Manufacturer)
-                Me.Tree_SystemInfo.Nodes("Node_Motherboard").Nodes.Add("Product: " & disk.Product)
-                Me.Tree_SystemInfo.Nodes("Node_Motherboard").Nodes.Add("Serial Number: " & disk.SerialNumber)
-                Me.Tree_SystemInfo.Nodes("Node_Motherboard").Nodes.Add("Version: " & disk.Version)
+                Me.Tree_SystemInfo.Nodes("Node_Motherboard").Nodes.Add("Manufacturer: " & board.Manufacturer)
+                Me.Tree_SystemInfo.Nodes("Node_Motherboard").Nodes.Add("Product: " & board.Product)
+                Me.Tree_SystemInfo.Nodes("Node_Motherboard").Nodes.Add("Serial Number: " & board.SerialNumber)
+                Me.Tree_SystemInfo.Nodes("Node_Motherboard").Nodes.Add("Version: " & board.Version)
             Catch ex As Exception
             End Try
         Next

@@ -59,7 +59,7 @@ Public Class Main
 
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles btn_SystemCleaner.Click
+    Private Sub btn_SystemCleaner_Click(sender As Object, e As EventArgs) Handles btn_SystemCleaner.Click
 
         Cleaning.TopLevel = False
         Try
