@@ -6,7 +6,6 @@ Partial Public Class Info
     ''' writes to the default Info form's tree, not necessarily the instance this is called on.
     ''' </summary>
     Public Sub GetBiosInfo()
-        Dim Manageclass As String = String.Empty
         Dim computer As String = "."
 
         ' The "." in the moniker is the local machine; "impersonate" runs the query under the

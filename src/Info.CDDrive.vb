@@ -15,7 +15,6 @@ Partial Public Class Info
         ' reach the caller.
         objWMIService = GetObject("winmgmts:{impersonationLevel=impersonate}!\\" & strComputer & "\root\cimv2")
         colItems = objWMIService.ExecQuery("Select * from Win32_CDROMDrive")
-        Dim filesize As New filesize.filesize
         For Each objItem In colItems
             ' Once reached, this stays in force for the rest of the procedure. Any line that
             ' throws, such as a property the drive does not report, is skipped, so a branch can

@@ -16,7 +16,6 @@ Partial Public Class Info
         ' With no disks the loop adds nothing.
         Dim disks As Object = wmi.ExecQuery("Select * from Win32_DiskDrive")
 
-        Dim fs As New filesize.filesize
         For Each disk In disks
             ' From here on, a failing statement is skipped and the next one runs. A misspelled
             ' property or a missing Node_Drives branch drops only that node; array properties go

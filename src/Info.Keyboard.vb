@@ -13,7 +13,6 @@ Partial Public Class Info
         strComputer = "."
         Dim objWMIService = GetObject("winmgmts:{impersonationLevel=impersonate}!\\" & strComputer & "\root\cimv2")
         Dim colItems = objWMIService.ExecQuery("Select * from Win32_Keyboard")
-        Dim enc As New filesize.filesize
 
         For Each objItem In colItems
             ' Any failing line, such as a missing "Node_Other" root, is skipped and the next runs,

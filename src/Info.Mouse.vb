@@ -10,7 +10,6 @@ Partial Public Class Info
         ' identity.
         Dim objWMIService As Object = GetObject("winmgmts:{impersonationLevel=impersonate}!\\" & strComputer & "\root\cimv2")
         Dim objItems As Object = objWMIService.ExecQuery("Select * from Win32_PointingDevice")
-        Dim fs As filesize.filesize = New filesize.filesize()
         For Each objItem As Object In objItems
             ' From here on, a failed property read or Add only skips that one row, so a device
             ' still gets its other rows.

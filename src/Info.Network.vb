@@ -15,7 +15,6 @@ Partial Public Class Info
         ' credentials.
         Dim objWMIService As Object = GetObject("winmgmts:{impersonationLevel=impersonate}!\\" & strComputer & "\root\cimv2")
         Dim objItems As Object = objWMIService.ExecQuery("Select * from Win32_NetworkAdapter")
-        Dim lngDivider As New filesize.filesize
         For Each objItem In objItems
 
 

@@ -45,21 +45,19 @@ Partial Public Class Info
         Dim ReturnValue As String = Nothing
         Select Case InitialStatus
 
-            ' The string literal is converted to the UInt16 value 1, so the case compares numbers,
-            ' not text.
-            Case CType("1", UInt16)
+            Case 1
                 ReturnValue = "Other"
 
-            Case CType("2", UInt16)
+            Case 2
                 ReturnValue = "Unknown"
 
-            Case CType("3", UInt16)
+            Case 3
                 ReturnValue = "Enabled"
 
-            Case CType("4", UInt16)
+            Case 4
                 ReturnValue = "Disabled"
 
-            Case CType("5", UInt16)
+            Case 5
                 ReturnValue = "Not Applicable"
 
             Case Else
@@ -158,8 +156,6 @@ Partial Public Class Info
 
             ExportText &= vbNewLine & Tree_SystemInfo.SelectedNode.Parent.Text
 
-            Dim ParentIndex As Integer = Tree_SystemInfo.SelectedNode.Parent.Index
-
             For i0 As Integer = 0 To Tree_SystemInfo.SelectedNode.Parent.Nodes.Count - 1
 
                 ExportText &= vbNewLine & Tree_SystemInfo.SelectedNode.Parent.Nodes(i0).Text
@@ -180,8 +176,6 @@ Partial Public Class Info
 
             ExportText &= vbNewLine & Tree_SystemInfo.SelectedNode.Text
             SaveInfos.FileName = Tree_SystemInfo.SelectedNode.Text & ".txt"
-
-            Dim ParentIndex As Integer = Tree_SystemInfo.SelectedNode.Index
 
             For i0 As Integer = 0 To Tree_SystemInfo.SelectedNode.Nodes.Count - 1
 
@@ -280,8 +274,6 @@ Partial Public Class Info
 
             ExportText &= vbNewLine & "<p>" & Net.WebUtility.HtmlEncode(Tree_SystemInfo.SelectedNode.Parent.Text) & "</p>"
 
-            Dim ParentIndex As Integer = Tree_SystemInfo.SelectedNode.Parent.Index
-
             For i0 As Integer = 0 To Tree_SystemInfo.SelectedNode.Parent.Nodes.Count - 1
 
                 ExportText &= vbNewLine & "<p>" & Net.WebUtility.HtmlEncode(Tree_SystemInfo.SelectedNode.Parent.Nodes(i0).Text) & "</p>"
@@ -308,8 +300,6 @@ Partial Public Class Info
 
             ExportText &= vbNewLine & "<p>" & Net.WebUtility.HtmlEncode(Tree_SystemInfo.SelectedNode.Text) & "</p>"
             SaveInfos.FileName = Tree_SystemInfo.SelectedNode.Text & ".html"
-
-            Dim ParentIndex As Integer = Tree_SystemInfo.SelectedNode.Index
 
             For i0 As Integer = 0 To Tree_SystemInfo.SelectedNode.Nodes.Count - 1
 

@@ -14,7 +14,6 @@ Partial Class Info
         Dim ObjWMIService As Object
         Dim ColItems As Object
         Dim Item As Object
-        Dim fs As New filesize.filesize
 
         ' The error handler is not yet active here, so a failed connection or query raises to the
         ' caller. All WMI members are late-bound through Object, so a misspelt property name only

@@ -10,10 +10,9 @@ Partial Public Class Info
     'Translation of the RamMemory Form Factor
     Public Function RamFormFactor(Valore As String) As String
         Dim _Read As String = "0"
-        Dim Variabile As String = Valore
         ' Matching is on the exact text, so "08" or " 8" falls to Case Else. Nothing and codes
         ' above 23 also give "Unknown".
-        Select Case Variabile
+        Select Case Valore
             Case "0"
                 _Read = "Unknown"
             Case "1"
@@ -72,9 +71,8 @@ Partial Public Class Info
     'Translation of the Ram Memory type
     Public Function RamMemoryType(Valore As String) As String
         Dim _Read As String = "0"
-        Dim Variabile As String = Valore
         ' Codes above 21 give "Unknown", the same text as code 0.
-        Select Case Variabile
+        Select Case Valore
             Case "0"
                 _Read = "Unknown"
             Case "1"
@@ -129,10 +127,9 @@ Partial Public Class Info
     'Translation of the Type Detail
     Public Function RamTypeDetail(Valore As String) As String
         Dim _Read As String = "0"
-        Dim Variabile As String = Valore
         ' Each case is a single bit. A combined value such as 132 (128 Synchronous + 4 Unknown)
         ' matches nothing and returns "Unknown", as does "0".
-        Select Case Variabile
+        Select Case Valore
             Case "1"
                 _Read = "Reserved"
             Case "2"
@@ -180,8 +177,6 @@ Partial Public Class Info
         Dim machine As Object = GetObject("winmgmts:{impersonationLevel=impersonate}!\\" & server & "\root\cimv2")
         ' Late-bound query that returns one entry per processor socket.
         Dim processors As Object = machine.ExecQuery("Select * from Win32_Processor")
-        Dim SizeFormatter As New filesize.filesize
-
 
         For Each processor In processors
             ' Any failing line below adds no node and the loop carries on. This covers a property
@@ -219,8 +214,7 @@ Partial Public Class Info
     ''' </summary>
     Public Function ProcessorArchitecture(Valore As String) As String
         Dim _Read As String = "0"
-        Dim Variabile As String = Valore
-        Select Case Variabile
+        Select Case Valore
             Case "0" 'x86
                 _Read = "x86"
             Case "1" 'MIPS

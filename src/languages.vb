@@ -22,7 +22,7 @@ Module languages
             Try
                 For a As Integer = 0 To dir.Count - 1
                     doc.Load(dir(a))
-                    Dim filename As String = My.Computer.FileSystem.GetFileInfo(dir(a).ToString).Name.Replace(".xml", "")
+                    Dim filename As String = My.Computer.FileSystem.GetFileInfo(dir(a)).Name.Replace(".xml", "")
                     ' The saved setting holds a file name such as "eng" for eng.xml, not the
                     ' display name.
                     If Active_Language = filename Then
@@ -47,7 +47,6 @@ Module languages
     ''' left unchanged.
     ''' </summary>
     Public Sub set_language(ByVal SelectedLanguage As String)
-        Dim SelectedLanguage_Modificata As String = SelectedLanguage
         Dim dir As System.Collections.ObjectModel.ReadOnlyCollection(Of String) = My.Computer.FileSystem.GetFiles(My.Application.Info.DirectoryPath & "\lang\", FileIO.SearchOption.SearchTopLevelOnly, "*.xml")
         If dir.Count > 0 Then
             'dichiarazione del file xml
@@ -55,8 +54,8 @@ Module languages
 
             For a = 0 To dir.Count - 1
                 doc.Load(dir(a))
-                If SelectedLanguage_Modificata = doc.GetElementsByTagName("lang_name").Item(0).InnerText Then
-                    Dim filename As String = My.Computer.FileSystem.GetFileInfo(dir(a).ToString).Name.Replace(".xml", "")
+                If SelectedLanguage = doc.GetElementsByTagName("lang_name").Item(0).InnerText Then
+                    Dim filename As String = My.Computer.FileSystem.GetFileInfo(dir(a)).Name.Replace(".xml", "")
                     My.Settings.Language = filename
                     Exit For
                 End If
